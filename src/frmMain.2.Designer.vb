@@ -1,0 +1,959 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponentPart2()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmMain))
+        Me.Label5.TabIndex = 13
+        Me.Label5.Text = "Elapsed Time"
+        Me.Label5.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.Label6.Font = New System.Drawing.Font("Georgia", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label6.Location = New System.Drawing.Point(14, 168)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(139, 25)
+        Me.Label6.TabIndex = 12
+        Me.Label6.Text = "ESTD Finish"
+        Me.Label6.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.Label3.Font = New System.Drawing.Font("Georgia", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label3.Location = New System.Drawing.Point(309, 103)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(139, 25)
+        Me.Label3.TabIndex = 11
+        Me.Label3.Text = "Average Round"
+        Me.Label3.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.Label2.Font = New System.Drawing.Font("Georgia", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.Location = New System.Drawing.Point(161, 103)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(139, 25)
+        Me.Label2.TabIndex = 10
+        Me.Label2.Text = "Current Round"
+        Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.Label1.Font = New System.Drawing.Font("Georgia", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.Location = New System.Drawing.Point(14, 103)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(139, 25)
+        Me.Label1.TabIndex = 9
+        Me.Label1.Text = "Start Time"
+        Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblPauseElapsed.Font = New System.Drawing.Font("Times New Roman", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblPauseElapsed.ForeColor = System.Drawing.SystemColors.ControlLightLight
+        Me.lblPauseElapsed.Location = New System.Drawing.Point(309, 196)
+        Me.lblPauseElapsed.Name = "lblPauseElapsed"
+        Me.lblPauseElapsed.Size = New System.Drawing.Size(139, 32)
+        Me.lblPauseElapsed.TabIndex = 8
+        Me.lblPauseElapsed.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.lblElapsedTime.Font = New System.Drawing.Font("Times New Roman", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblElapsedTime.ForeColor = System.Drawing.SystemColors.ControlLightLight
+        Me.lblElapsedTime.Location = New System.Drawing.Point(161, 196)
+        Me.lblElapsedTime.Name = "lblElapsedTime"
+        Me.lblElapsedTime.Size = New System.Drawing.Size(139, 32)
+        Me.lblElapsedTime.TabIndex = 7
+        Me.lblElapsedTime.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.lblFinishTime.Font = New System.Drawing.Font("Times New Roman", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblFinishTime.Location = New System.Drawing.Point(14, 196)
+        Me.lblFinishTime.Name = "lblFinishTime"
+        Me.lblFinishTime.Size = New System.Drawing.Size(139, 32)
+        Me.lblFinishTime.TabIndex = 6
+        Me.lblFinishTime.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.lblAvgRound.Font = New System.Drawing.Font("Times New Roman", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblAvgRound.Location = New System.Drawing.Point(308, 130)
+        Me.lblAvgRound.Name = "lblAvgRound"
+        Me.lblAvgRound.Size = New System.Drawing.Size(139, 32)
+        Me.lblAvgRound.TabIndex = 5
+        Me.lblAvgRound.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.lblRoundElapsed.Font = New System.Drawing.Font("Times New Roman", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblRoundElapsed.ForeColor = System.Drawing.SystemColors.ControlLightLight
+        Me.lblRoundElapsed.Location = New System.Drawing.Point(161, 130)
+        Me.lblRoundElapsed.Name = "lblRoundElapsed"
+        Me.lblRoundElapsed.Size = New System.Drawing.Size(139, 32)
+        Me.lblRoundElapsed.TabIndex = 4
+        Me.lblRoundElapsed.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.cmdPause.Enabled = False
+        Me.cmdPause.Font = New System.Drawing.Font("Georgia", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdPause.Location = New System.Drawing.Point(234, 28)
+        Me.cmdPause.Name = "cmdPause"
+        Me.cmdPause.Size = New System.Drawing.Size(214, 40)
+        Me.cmdPause.TabIndex = 1
+        Me.cmdPause.Text = "&Pause"
+        Me.cmdPause.UseVisualStyleBackColor = True
+        Me.cmdTourneyStart.Enabled = False
+        Me.cmdTourneyStart.Font = New System.Drawing.Font("Georgia", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdTourneyStart.Location = New System.Drawing.Point(16, 28)
+        Me.cmdTourneyStart.Name = "cmdTourneyStart"
+        Me.cmdTourneyStart.Size = New System.Drawing.Size(214, 40)
+        Me.cmdTourneyStart.TabIndex = 0
+        Me.cmdTourneyStart.Text = "&Start"
+        Me.cmdTourneyStart.UseVisualStyleBackColor = True
+        Me.lbltwTotalPayout.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lbltwTotalPayout.Font = New System.Drawing.Font("Georgia", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbltwTotalPayout.Location = New System.Drawing.Point(186, 419)
+        Me.lbltwTotalPayout.Name = "lbltwTotalPayout"
+        Me.lbltwTotalPayout.Size = New System.Drawing.Size(154, 29)
+        Me.lbltwTotalPayout.TabIndex = 9
+        Me.lbltwTotalPayout.Text = "lbltwTotalPayout"
+        Me.lbltwTotalPayout.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.Label36.AutoSize = True
+        Me.Label36.Location = New System.Drawing.Point(9, 102)
+        Me.Label36.Name = "Label36"
+        Me.Label36.Size = New System.Drawing.Size(50, 18)
+        Me.Label36.TabIndex = 30
+        Me.Label36.Text = "Name"
+        Me.lbLottoMatch.FormattingEnabled = True
+        Me.lbLottoMatch.ItemHeight = 29
+        Me.lbLottoMatch.Location = New System.Drawing.Point(28, 36)
+        Me.lbLottoMatch.Name = "lbLottoMatch"
+        Me.lbLottoMatch.Size = New System.Drawing.Size(224, 33)
+        Me.lbLottoMatch.TabIndex = 8
+        Me.lbLottoMatch.Visible = False
+        Me.LottoCard02.Image = CType(resources.GetObject("LottoCard02.Image"), System.Drawing.Image)
+        Me.LottoCard02.InitialImage = Nothing
+        Me.LottoCard02.Location = New System.Drawing.Point(186, 114)
+        Me.LottoCard02.Name = "LottoCard02"
+        Me.LottoCard02.Size = New System.Drawing.Size(120, 172)
+        Me.LottoCard02.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.LottoCard02.TabIndex = 1
+        Me.LottoCard02.TabStop = False
+        Me.chkDrawJoker.AutoSize = True
+        Me.chkDrawJoker.Location = New System.Drawing.Point(715, 41)
+        Me.chkDrawJoker.Name = "chkDrawJoker"
+        Me.chkDrawJoker.Size = New System.Drawing.Size(259, 33)
+        Me.chkDrawJoker.TabIndex = 9
+        Me.chkDrawJoker.Text = "Make first card Joker"
+        Me.chkDrawJoker.UseVisualStyleBackColor = True
+        Me.LottoCard07.Image = CType(resources.GetObject("LottoCard07.Image"), System.Drawing.Image)
+        Me.LottoCard07.InitialImage = Nothing
+        Me.LottoCard07.Location = New System.Drawing.Point(876, 114)
+        Me.LottoCard07.Name = "LottoCard07"
+        Me.LottoCard07.Size = New System.Drawing.Size(120, 172)
+        Me.LottoCard07.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.LottoCard07.TabIndex = 6
+        Me.LottoCard07.TabStop = False
+        Me.LottoCard01.Image = CType(resources.GetObject("LottoCard01.Image"), System.Drawing.Image)
+        Me.LottoCard01.InitialImage = Nothing
+        Me.LottoCard01.Location = New System.Drawing.Point(48, 114)
+        Me.LottoCard01.Name = "LottoCard01"
+        Me.LottoCard01.Size = New System.Drawing.Size(120, 172)
+        Me.LottoCard01.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.LottoCard01.TabIndex = 0
+        Me.LottoCard01.TabStop = False
+        Me.tbLottoDraw.Controls.Add(Me.LottoCard15)
+        Me.tbLottoDraw.Controls.Add(Me.LottoCard09)
+        Me.tbLottoDraw.Controls.Add(Me.LottoCard10)
+        Me.tbLottoDraw.Controls.Add(Me.LottoCard11)
+        Me.tbLottoDraw.Controls.Add(Me.LottoCard16)
+        Me.tbLottoDraw.Controls.Add(Me.LottoCard14)
+        Me.tbLottoDraw.Controls.Add(Me.LottoCard12)
+        Me.tbLottoDraw.Controls.Add(Me.LottoCard13)
+        Me.tbLottoDraw.Controls.Add(Me.chkDrawJoker)
+        Me.tbLottoDraw.Controls.Add(Me.LottoCard07)
+        Me.tbLottoDraw.Controls.Add(Me.LottoCard01)
+        Me.tbLottoDraw.Controls.Add(Me.lbLottoMatch)
+        Me.tbLottoDraw.Controls.Add(Me.LottoCard02)
+        Me.tbLottoDraw.Controls.Add(Me.btnResetLotto)
+        Me.tbLottoDraw.Controls.Add(Me.LottoCard03)
+        Me.tbLottoDraw.Controls.Add(Me.btnDrawCard)
+        Me.tbLottoDraw.Controls.Add(Me.LottoCard08)
+        Me.tbLottoDraw.Controls.Add(Me.LottoCard06)
+        Me.tbLottoDraw.Controls.Add(Me.LottoCard04)
+        Me.tbLottoDraw.Controls.Add(Me.LottoCard05)
+        Me.tbLottoDraw.Location = New System.Drawing.Point(4, 38)
+        Me.tbLottoDraw.Name = "tbLottoDraw"
+        Me.tbLottoDraw.Size = New System.Drawing.Size(1191, 521)
+        Me.tbLottoDraw.TabIndex = 11
+        Me.tbLottoDraw.Text = "  Lotto  "
+        Me.tbLottoDraw.UseVisualStyleBackColor = True
+        Me.LottoCard15.Image = CType(resources.GetObject("LottoCard15.Image"), System.Drawing.Image)
+        Me.LottoCard15.InitialImage = Nothing
+        Me.LottoCard15.Location = New System.Drawing.Point(876, 317)
+        Me.LottoCard15.Name = "LottoCard15"
+        Me.LottoCard15.Size = New System.Drawing.Size(120, 172)
+        Me.LottoCard15.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.LottoCard15.TabIndex = 16
+        Me.LottoCard15.TabStop = False
+        Me.LottoCard09.Image = CType(resources.GetObject("LottoCard09.Image"), System.Drawing.Image)
+        Me.LottoCard09.InitialImage = Nothing
+        Me.LottoCard09.Location = New System.Drawing.Point(48, 317)
+        Me.LottoCard09.Name = "LottoCard09"
+        Me.LottoCard09.Size = New System.Drawing.Size(120, 172)
+        Me.LottoCard09.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.LottoCard09.TabIndex = 10
+        Me.LottoCard09.TabStop = False
+        Me.LottoCard10.Image = CType(resources.GetObject("LottoCard10.Image"), System.Drawing.Image)
+        Me.LottoCard10.InitialImage = Nothing
+        Me.LottoCard10.Location = New System.Drawing.Point(186, 317)
+        Me.LottoCard10.Name = "LottoCard10"
+        Me.LottoCard10.Size = New System.Drawing.Size(120, 172)
+        Me.LottoCard10.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.LottoCard10.TabIndex = 11
+        Me.LottoCard10.TabStop = False
+        Me.LottoCard11.Image = CType(resources.GetObject("LottoCard11.Image"), System.Drawing.Image)
+        Me.LottoCard11.InitialImage = Nothing
+        Me.LottoCard11.Location = New System.Drawing.Point(324, 317)
+        Me.LottoCard11.Name = "LottoCard11"
+        Me.LottoCard11.Size = New System.Drawing.Size(120, 172)
+        Me.LottoCard11.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.LottoCard11.TabIndex = 12
+        Me.LottoCard11.TabStop = False
+        Me.LottoCard16.Image = CType(resources.GetObject("LottoCard16.Image"), System.Drawing.Image)
+        Me.LottoCard16.InitialImage = Nothing
+        Me.LottoCard16.Location = New System.Drawing.Point(1014, 317)
+        Me.LottoCard16.Name = "LottoCard16"
+        Me.LottoCard16.Size = New System.Drawing.Size(120, 172)
+        Me.LottoCard16.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.LottoCard16.TabIndex = 17
+        Me.LottoCard16.TabStop = False
+        Me.LottoCard14.Image = CType(resources.GetObject("LottoCard14.Image"), System.Drawing.Image)
+        Me.LottoCard14.InitialImage = Nothing
+        Me.LottoCard14.Location = New System.Drawing.Point(738, 317)
+        Me.LottoCard14.Name = "LottoCard14"
+        Me.LottoCard14.Size = New System.Drawing.Size(120, 172)
+        Me.LottoCard14.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.LottoCard14.TabIndex = 15
+        Me.LottoCard14.TabStop = False
+        Me.LottoCard12.Image = CType(resources.GetObject("LottoCard12.Image"), System.Drawing.Image)
+        Me.LottoCard12.InitialImage = Nothing
+        Me.LottoCard12.Location = New System.Drawing.Point(462, 317)
+        Me.LottoCard12.Name = "LottoCard12"
+        Me.LottoCard12.Size = New System.Drawing.Size(120, 172)
+        Me.LottoCard12.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.LottoCard12.TabIndex = 13
+        Me.LottoCard12.TabStop = False
+        Me.LottoCard13.Image = CType(resources.GetObject("LottoCard13.Image"), System.Drawing.Image)
+        Me.LottoCard13.InitialImage = Nothing
+        Me.LottoCard13.Location = New System.Drawing.Point(600, 317)
+        Me.LottoCard13.Name = "LottoCard13"
+        Me.LottoCard13.Size = New System.Drawing.Size(120, 172)
+        Me.LottoCard13.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.LottoCard13.TabIndex = 14
+        Me.LottoCard13.TabStop = False
+        Me.btnResetLotto.Location = New System.Drawing.Point(1009, 27)
+        Me.btnResetLotto.Name = "btnResetLotto"
+        Me.btnResetLotto.Size = New System.Drawing.Size(170, 60)
+        Me.btnResetLotto.TabIndex = 1
+        Me.btnResetLotto.Text = "Reset"
+        Me.btnResetLotto.UseVisualStyleBackColor = True
+        Me.LottoCard03.Image = CType(resources.GetObject("LottoCard03.Image"), System.Drawing.Image)
+        Me.LottoCard03.InitialImage = Nothing
+        Me.LottoCard03.Location = New System.Drawing.Point(324, 114)
+        Me.LottoCard03.Name = "LottoCard03"
+        Me.LottoCard03.Size = New System.Drawing.Size(120, 172)
+        Me.LottoCard03.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.LottoCard03.TabIndex = 2
+        Me.LottoCard03.TabStop = False
+        Me.btnDrawCard.Location = New System.Drawing.Point(510, 27)
+        Me.btnDrawCard.Name = "btnDrawCard"
+        Me.btnDrawCard.Size = New System.Drawing.Size(170, 60)
+        Me.btnDrawCard.TabIndex = 0
+        Me.btnDrawCard.Text = "Draw Card"
+        Me.btnDrawCard.UseVisualStyleBackColor = True
+        Me.LottoCard08.Image = CType(resources.GetObject("LottoCard08.Image"), System.Drawing.Image)
+        Me.LottoCard08.InitialImage = Nothing
+        Me.LottoCard08.Location = New System.Drawing.Point(1014, 114)
+        Me.LottoCard08.Name = "LottoCard08"
+        Me.LottoCard08.Size = New System.Drawing.Size(120, 172)
+        Me.LottoCard08.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.LottoCard08.TabIndex = 7
+        Me.LottoCard08.TabStop = False
+        Me.LottoCard06.Image = CType(resources.GetObject("LottoCard06.Image"), System.Drawing.Image)
+        Me.LottoCard06.InitialImage = Nothing
+        Me.LottoCard06.Location = New System.Drawing.Point(738, 114)
+        Me.LottoCard06.Name = "LottoCard06"
+        Me.LottoCard06.Size = New System.Drawing.Size(120, 172)
+        Me.LottoCard06.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.LottoCard06.TabIndex = 5
+        Me.LottoCard06.TabStop = False
+        Me.LottoCard04.Image = CType(resources.GetObject("LottoCard04.Image"), System.Drawing.Image)
+        Me.LottoCard04.InitialImage = Nothing
+        Me.LottoCard04.Location = New System.Drawing.Point(462, 114)
+        Me.LottoCard04.Name = "LottoCard04"
+        Me.LottoCard04.Size = New System.Drawing.Size(120, 172)
+        Me.LottoCard04.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.LottoCard04.TabIndex = 3
+        Me.LottoCard04.TabStop = False
+        Me.LottoCard05.Image = CType(resources.GetObject("LottoCard05.Image"), System.Drawing.Image)
+        Me.LottoCard05.InitialImage = Nothing
+        Me.LottoCard05.Location = New System.Drawing.Point(600, 114)
+        Me.LottoCard05.Name = "LottoCard05"
+        Me.LottoCard05.Size = New System.Drawing.Size(120, 172)
+        Me.LottoCard05.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.LottoCard05.TabIndex = 4
+        Me.LottoCard05.TabStop = False
+        Me.labeltotalpayout.Font = New System.Drawing.Font("Georgia", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.labeltotalpayout.Location = New System.Drawing.Point(52, 421)
+        Me.labeltotalpayout.Name = "labeltotalpayout"
+        Me.labeltotalpayout.Size = New System.Drawing.Size(129, 24)
+        Me.labeltotalpayout.TabIndex = 8
+        Me.labeltotalpayout.Text = "Total Payout:"
+        Me.GroupBox14.BackColor = System.Drawing.Color.Transparent
+        Me.GroupBox14.Controls.Add(Me.lbltwTotalPayout)
+        Me.GroupBox14.Controls.Add(Me.labeltotalpayout)
+        Me.GroupBox14.Controls.Add(Me.chkDropCents)
+        Me.GroupBox14.Controls.Add(Me.lvWinnerView)
+        Me.GroupBox14.Font = New System.Drawing.Font("Georgia", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GroupBox14.Location = New System.Drawing.Point(6, 6)
+        Me.GroupBox14.Name = "GroupBox14"
+        Me.GroupBox14.Size = New System.Drawing.Size(565, 455)
+        Me.GroupBox14.TabIndex = 2
+        Me.GroupBox14.TabStop = False
+        Me.GroupBox14.Text = "Tournament Winners"
+        Me.chkDropCents.Font = New System.Drawing.Font("Georgia", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkDropCents.Location = New System.Drawing.Point(418, 418)
+        Me.chkDropCents.Name = "chkDropCents"
+        Me.chkDropCents.Size = New System.Drawing.Size(139, 30)
+        Me.chkDropCents.TabIndex = 1
+        Me.chkDropCents.Text = "Drop Cents"
+        Me.chkDropCents.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.chkDropCents.UseVisualStyleBackColor = True
+        Me.lvWinnerView.Font = New System.Drawing.Font("Georgia", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lvWinnerView.Location = New System.Drawing.Point(6, 20)
+        Me.lvWinnerView.MultiSelect = False
+        Me.lvWinnerView.Name = "lvWinnerView"
+        Me.lvWinnerView.ShowItemToolTips = True
+        Me.lvWinnerView.Size = New System.Drawing.Size(553, 394)
+        Me.lvWinnerView.TabIndex = 0
+        Me.lvWinnerView.UseCompatibleStateImageBehavior = False
+        Me.lvWinnerView.View = System.Windows.Forms.View.Details
+        Me.frmPartnerScore.Controls.Add(Me.ComboScorePartner)
+        Me.frmPartnerScore.Controls.Add(Me.lblPartnerName)
+        Me.frmPartnerScore.Controls.Add(Me.Label20)
+        Me.frmPartnerScore.Controls.Add(Me.Label23)
+        Me.frmPartnerScore.Font = New System.Drawing.Font("Georgia", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.frmPartnerScore.Location = New System.Drawing.Point(6, 19)
+        Me.frmPartnerScore.Name = "frmPartnerScore"
+        Me.frmPartnerScore.Size = New System.Drawing.Size(588, 95)
+        Me.frmPartnerScore.TabIndex = 20
+        Me.frmPartnerScore.TabStop = False
+        Me.frmPartnerScore.Text = "Partner Round Score"
+        Me.ComboScorePartner.DropDownHeight = 315
+        Me.ComboScorePartner.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboScorePartner.Font = New System.Drawing.Font("Georgia", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ComboScorePartner.FormattingEnabled = True
+        Me.ComboScorePartner.IntegralHeight = False
+        Me.ComboScorePartner.Location = New System.Drawing.Point(513, 48)
+        Me.ComboScorePartner.Name = "ComboScorePartner"
+        Me.ComboScorePartner.Size = New System.Drawing.Size(64, 39)
+        Me.ComboScorePartner.TabIndex = 0
+        Me.lblPartnerName.BackColor = System.Drawing.Color.LightGray
+        Me.lblPartnerName.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblPartnerName.Font = New System.Drawing.Font("Georgia", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblPartnerName.Location = New System.Drawing.Point(9, 48)
+        Me.lblPartnerName.Name = "lblPartnerName"
+        Me.lblPartnerName.Size = New System.Drawing.Size(499, 39)
+        Me.lblPartnerName.TabIndex = 0
+        Me.lblPartnerName.Text = "lblPartnerName"
+        Me.lblPartnerName.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.Label20.AutoSize = True
+        Me.Label20.Location = New System.Drawing.Point(522, 23)
+        Me.Label20.Name = "Label20"
+        Me.Label20.Size = New System.Drawing.Size(47, 18)
+        Me.Label20.TabIndex = 22
+        Me.Label20.Text = "Score"
+        Me.Label23.AutoSize = True
+        Me.Label23.Location = New System.Drawing.Point(9, 23)
+        Me.Label23.Name = "Label23"
+        Me.Label23.Size = New System.Drawing.Size(50, 18)
+        Me.Label23.TabIndex = 12
+        Me.Label23.Text = "Name"
+        Me.boxOweOppo.Controls.Add(Me.lblTotalFeeOppo2)
+        Me.boxOweOppo.Controls.Add(Me.lblTotalFeeOppo1)
+        Me.boxOweOppo.Controls.Add(Me.checkPaidOppo1)
+        Me.boxOweOppo.Controls.Add(Me.checkPaidOppo2)
+        Me.boxOweOppo.Font = New System.Drawing.Font("Georgia", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.boxOweOppo.Location = New System.Drawing.Point(961, 20)
+        Me.boxOweOppo.Name = "boxOweOppo"
+        Me.boxOweOppo.Size = New System.Drawing.Size(196, 179)
+        Me.boxOweOppo.TabIndex = 23
+        Me.boxOweOppo.TabStop = False
+        Me.boxOweOppo.Text = "Owe"
+        Me.lblTotalFeeOppo2.BackColor = System.Drawing.Color.LightGray
+        Me.lblTotalFeeOppo2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblTotalFeeOppo2.Font = New System.Drawing.Font("Georgia", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTotalFeeOppo2.ForeColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.lblTotalFeeOppo2.Location = New System.Drawing.Point(11, 128)
+        Me.lblTotalFeeOppo2.Name = "lblTotalFeeOppo2"
+        Me.lblTotalFeeOppo2.Size = New System.Drawing.Size(175, 38)
+        Me.lblTotalFeeOppo2.TabIndex = 26
+        Me.lblTotalFeeOppo2.Text = "lblTotalFeeOppo2"
+        Me.lblTotalFeeOppo2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblTotalFeeOppo1.BackColor = System.Drawing.Color.LightGray
+        Me.lblTotalFeeOppo1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblTotalFeeOppo1.Font = New System.Drawing.Font("Georgia", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTotalFeeOppo1.ForeColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.lblTotalFeeOppo1.Location = New System.Drawing.Point(11, 48)
+        Me.lblTotalFeeOppo1.Name = "lblTotalFeeOppo1"
+        Me.lblTotalFeeOppo1.Size = New System.Drawing.Size(175, 38)
+        Me.lblTotalFeeOppo1.TabIndex = 25
+        Me.lblTotalFeeOppo1.Text = "lblTotalFeeOppo1"
+        Me.lblTotalFeeOppo1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.checkPaidOppo1.AutoSize = True
+        Me.checkPaidOppo1.Location = New System.Drawing.Point(69, 23)
+        Me.checkPaidOppo1.Name = "checkPaidOppo1"
+        Me.checkPaidOppo1.Size = New System.Drawing.Size(58, 22)
+        Me.checkPaidOppo1.TabIndex = 0
+        Me.checkPaidOppo1.Text = "Paid"
+        Me.checkPaidOppo1.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.checkPaidOppo1.UseVisualStyleBackColor = True
+        Me.checkPaidOppo2.AutoSize = True
+        Me.checkPaidOppo2.Location = New System.Drawing.Point(69, 102)
+        Me.checkPaidOppo2.Name = "checkPaidOppo2"
+        Me.checkPaidOppo2.Size = New System.Drawing.Size(58, 22)
+        Me.checkPaidOppo2.TabIndex = 1
+        Me.checkPaidOppo2.Text = "Paid"
+        Me.checkPaidOppo2.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.checkPaidOppo2.UseVisualStyleBackColor = True
+        Me.boxCumOppo.Controls.Add(Me.lblTotalScoreOppo2)
+        Me.boxCumOppo.Controls.Add(Me.lblTotalScoreOppo1)
+        Me.boxCumOppo.Controls.Add(Me.Label45)
+        Me.boxCumOppo.Controls.Add(Me.Label47)
+        Me.boxCumOppo.Controls.Add(Me.Label48)
+        Me.boxCumOppo.Controls.Add(Me.Label49)
+        Me.boxCumOppo.Controls.Add(Me.ComboLonesOppo2)
+        Me.boxCumOppo.Controls.Add(Me.ComboWoodsOppo2)
+        Me.boxCumOppo.Controls.Add(Me.ComboBumpsOppo2)
+        Me.boxCumOppo.Controls.Add(Me.ComboLonesOppo1)
+        Me.boxCumOppo.Controls.Add(Me.ComboWoodsOppo1)
+        Me.boxCumOppo.Controls.Add(Me.ComboBumpsOppo1)
+        Me.boxCumOppo.Controls.Add(Me.Label24)
+        Me.boxCumOppo.Controls.Add(Me.Label25)
+        Me.boxCumOppo.Controls.Add(Me.Label26)
+        Me.boxCumOppo.Controls.Add(Me.Label27)
+        Me.boxCumOppo.Font = New System.Drawing.Font("Georgia", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.boxCumOppo.Location = New System.Drawing.Point(600, 20)
+        Me.boxCumOppo.Name = "boxCumOppo"
+        Me.boxCumOppo.Size = New System.Drawing.Size(355, 179)
+        Me.boxCumOppo.TabIndex = 22
+        Me.boxCumOppo.TabStop = False
+        Me.boxCumOppo.Text = "Cumulative Values"
+        Me.lblTotalScoreOppo2.BackColor = System.Drawing.Color.GreenYellow
+        Me.lblTotalScoreOppo2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblTotalScoreOppo2.Font = New System.Drawing.Font("Georgia", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTotalScoreOppo2.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblTotalScoreOppo2.Location = New System.Drawing.Point(280, 128)
+        Me.lblTotalScoreOppo2.Name = "lblTotalScoreOppo2"
+        Me.lblTotalScoreOppo2.Size = New System.Drawing.Size(65, 38)
+        Me.lblTotalScoreOppo2.TabIndex = 42
+        Me.lblTotalScoreOppo2.Text = "lblTotalScoreOppo2"
+        Me.lblTotalScoreOppo2.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblTotalScoreOppo1.BackColor = System.Drawing.Color.GreenYellow
+        Me.lblTotalScoreOppo1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblTotalScoreOppo1.Font = New System.Drawing.Font("Georgia", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTotalScoreOppo1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblTotalScoreOppo1.Location = New System.Drawing.Point(280, 48)
+        Me.lblTotalScoreOppo1.Name = "lblTotalScoreOppo1"
+        Me.lblTotalScoreOppo1.Size = New System.Drawing.Size(65, 38)
+        Me.lblTotalScoreOppo1.TabIndex = 41
+        Me.lblTotalScoreOppo1.Text = "lblTotalScoreOppo1"
+        Me.lblTotalScoreOppo1.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.Label45.AutoSize = True
+        Me.Label45.Location = New System.Drawing.Point(14, 102)
+        Me.Label45.Name = "Label45"
+        Me.Label45.Size = New System.Drawing.Size(57, 18)
+        Me.Label45.TabIndex = 40
+        Me.Label45.Text = "Bumps"
+        Me.Label47.Font = New System.Drawing.Font("Georgia", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label47.Location = New System.Drawing.Point(280, 102)
+        Me.Label47.Name = "Label47"
+        Me.Label47.Size = New System.Drawing.Size(65, 18)
+        Me.Label47.TabIndex = 39
+        Me.Label47.Text = "Score"
+        Me.Label47.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.Label48.AutoSize = True
+        Me.Label48.Location = New System.Drawing.Point(105, 102)
+        Me.Label48.Name = "Label48"
+        Me.Label48.Size = New System.Drawing.Size(55, 18)
+        Me.Label48.TabIndex = 38
+        Me.Label48.Text = "Woods"
+        Me.Label49.AutoSize = True
+        Me.Label49.Location = New System.Drawing.Point(197, 102)
+        Me.Label49.Name = "Label49"
+        Me.Label49.Size = New System.Drawing.Size(50, 18)
+        Me.Label49.TabIndex = 37
+        Me.Label49.Text = "Lones"
+        Me.ComboLonesOppo2.DropDownHeight = 315
+        Me.ComboLonesOppo2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboLonesOppo2.Font = New System.Drawing.Font("Georgia", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ComboLonesOppo2.FormattingEnabled = True
+        Me.ComboLonesOppo2.IntegralHeight = False
+        Me.ComboLonesOppo2.Location = New System.Drawing.Point(190, 128)
+        Me.ComboLonesOppo2.Name = "ComboLonesOppo2"
+        Me.ComboLonesOppo2.Size = New System.Drawing.Size(64, 39)
+        Me.ComboLonesOppo2.TabIndex = 5
+        Me.ComboWoodsOppo2.DropDownHeight = 315
+        Me.ComboWoodsOppo2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboWoodsOppo2.Font = New System.Drawing.Font("Georgia", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ComboWoodsOppo2.FormattingEnabled = True
+        Me.ComboWoodsOppo2.IntegralHeight = False
+        Me.ComboWoodsOppo2.Location = New System.Drawing.Point(100, 128)
+        Me.ComboWoodsOppo2.Name = "ComboWoodsOppo2"
+        Me.ComboWoodsOppo2.Size = New System.Drawing.Size(64, 39)
+        Me.ComboWoodsOppo2.TabIndex = 4
+        Me.ComboBumpsOppo2.DropDownHeight = 315
+        Me.ComboBumpsOppo2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBumpsOppo2.Font = New System.Drawing.Font("Georgia", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ComboBumpsOppo2.FormattingEnabled = True
+        Me.ComboBumpsOppo2.IntegralHeight = False
+        Me.ComboBumpsOppo2.Location = New System.Drawing.Point(10, 128)
+        Me.ComboBumpsOppo2.Name = "ComboBumpsOppo2"
+        Me.ComboBumpsOppo2.Size = New System.Drawing.Size(64, 39)
+        Me.ComboBumpsOppo2.TabIndex = 3
+        Me.ComboLonesOppo1.DropDownHeight = 315
+        Me.ComboLonesOppo1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboLonesOppo1.Font = New System.Drawing.Font("Georgia", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ComboLonesOppo1.FormattingEnabled = True
+        Me.ComboLonesOppo1.IntegralHeight = False
+        Me.ComboLonesOppo1.Location = New System.Drawing.Point(190, 48)
+        Me.ComboLonesOppo1.Name = "ComboLonesOppo1"
+        Me.ComboLonesOppo1.Size = New System.Drawing.Size(64, 39)
+        Me.ComboLonesOppo1.TabIndex = 2
+        Me.ComboWoodsOppo1.DropDownHeight = 315
+        Me.ComboWoodsOppo1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboWoodsOppo1.Font = New System.Drawing.Font("Georgia", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ComboWoodsOppo1.FormattingEnabled = True
+        Me.ComboWoodsOppo1.IntegralHeight = False
+        Me.ComboWoodsOppo1.Location = New System.Drawing.Point(100, 48)
+        Me.ComboWoodsOppo1.Name = "ComboWoodsOppo1"
+        Me.ComboWoodsOppo1.Size = New System.Drawing.Size(64, 39)
+        Me.ComboWoodsOppo1.TabIndex = 1
+        Me.ComboBumpsOppo1.DropDownHeight = 315
+        Me.ComboBumpsOppo1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBumpsOppo1.Font = New System.Drawing.Font("Georgia", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ComboBumpsOppo1.FormattingEnabled = True
+        Me.ComboBumpsOppo1.IntegralHeight = False
+        Me.ComboBumpsOppo1.Location = New System.Drawing.Point(10, 48)
+        Me.ComboBumpsOppo1.Name = "ComboBumpsOppo1"
+        Me.ComboBumpsOppo1.Size = New System.Drawing.Size(64, 39)
+        Me.ComboBumpsOppo1.TabIndex = 0
+        Me.Label24.AutoSize = True
+        Me.Label24.Location = New System.Drawing.Point(14, 23)
+        Me.Label24.Name = "Label24"
+        Me.Label24.Size = New System.Drawing.Size(57, 18)
+        Me.Label24.TabIndex = 26
+        Me.Label24.Text = "Bumps"
+        Me.Label25.Font = New System.Drawing.Font("Georgia", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label25.Location = New System.Drawing.Point(280, 23)
+        Me.Label25.Name = "Label25"
+        Me.Label25.Size = New System.Drawing.Size(65, 18)
+        Me.Label25.TabIndex = 25
+        Me.Label25.Text = "Score"
+        Me.Label25.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.Label26.AutoSize = True
+        Me.Label26.Location = New System.Drawing.Point(105, 23)
+        Me.Label26.Name = "Label26"
+        Me.Label26.Size = New System.Drawing.Size(55, 18)
+        Me.Label26.TabIndex = 24
+        Me.Label26.Text = "Woods"
+        Me.Label27.AutoSize = True
+        Me.Label27.Location = New System.Drawing.Point(197, 23)
+        Me.Label27.Name = "Label27"
+        Me.Label27.Size = New System.Drawing.Size(50, 18)
+        Me.Label27.TabIndex = 23
+        Me.Label27.Text = "Lones"
+        Me.boxCumPartner.Controls.Add(Me.lblTotalScorePartner)
+        Me.boxCumPartner.Controls.Add(Me.ComboLonesPartner)
+        Me.boxCumPartner.Controls.Add(Me.ComboWoodsPartner)
+        Me.boxCumPartner.Controls.Add(Me.ComboBumpsPartner)
+        Me.boxCumPartner.Controls.Add(Me.Label16)
+        Me.boxCumPartner.Controls.Add(Me.Label17)
+        Me.boxCumPartner.Controls.Add(Me.Label18)
+        Me.boxCumPartner.Controls.Add(Me.Label19)
+        Me.boxCumPartner.Font = New System.Drawing.Font("Georgia", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.boxCumPartner.Location = New System.Drawing.Point(600, 19)
+        Me.boxCumPartner.Name = "boxCumPartner"
+        Me.boxCumPartner.Size = New System.Drawing.Size(355, 95)
+        Me.boxCumPartner.TabIndex = 21
+        Me.boxCumPartner.TabStop = False
+        Me.boxCumPartner.Text = "Cumulative Values"
+        Me.lblTotalScorePartner.BackColor = System.Drawing.Color.GreenYellow
+        Me.lblTotalScorePartner.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblTotalScorePartner.Font = New System.Drawing.Font("Georgia", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTotalScorePartner.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblTotalScorePartner.Location = New System.Drawing.Point(280, 48)
+        Me.lblTotalScorePartner.Name = "lblTotalScorePartner"
+        Me.lblTotalScorePartner.Size = New System.Drawing.Size(65, 38)
+        Me.lblTotalScorePartner.TabIndex = 30
+        Me.lblTotalScorePartner.Text = "lblTotalScorePartner"
+        Me.lblTotalScorePartner.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.ComboLonesPartner.DropDownHeight = 315
+        Me.ComboLonesPartner.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboLonesPartner.Font = New System.Drawing.Font("Georgia", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ComboLonesPartner.FormattingEnabled = True
+        Me.ComboLonesPartner.IntegralHeight = False
+        Me.ComboLonesPartner.Location = New System.Drawing.Point(190, 48)
+        Me.ComboLonesPartner.Name = "ComboLonesPartner"
+        Me.ComboLonesPartner.Size = New System.Drawing.Size(64, 39)
+        Me.ComboLonesPartner.TabIndex = 2
+        Me.ComboWoodsPartner.DropDownHeight = 315
+        Me.ComboWoodsPartner.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboWoodsPartner.Font = New System.Drawing.Font("Georgia", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ComboWoodsPartner.FormattingEnabled = True
+        Me.ComboWoodsPartner.IntegralHeight = False
+        Me.ComboWoodsPartner.Location = New System.Drawing.Point(100, 48)
+        Me.ComboWoodsPartner.Name = "ComboWoodsPartner"
+        Me.ComboWoodsPartner.Size = New System.Drawing.Size(64, 39)
+        Me.ComboWoodsPartner.TabIndex = 1
+        Me.ComboBumpsPartner.DropDownHeight = 315
+        Me.ComboBumpsPartner.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBumpsPartner.Font = New System.Drawing.Font("Georgia", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ComboBumpsPartner.FormattingEnabled = True
+        Me.ComboBumpsPartner.IntegralHeight = False
+        Me.ComboBumpsPartner.Location = New System.Drawing.Point(10, 48)
+        Me.ComboBumpsPartner.Name = "ComboBumpsPartner"
+        Me.ComboBumpsPartner.Size = New System.Drawing.Size(64, 39)
+        Me.ComboBumpsPartner.TabIndex = 0
+        Me.Label16.AutoSize = True
+        Me.Label16.Location = New System.Drawing.Point(14, 23)
+        Me.Label16.Name = "Label16"
+        Me.Label16.Size = New System.Drawing.Size(57, 18)
+        Me.Label16.TabIndex = 26
+        Me.Label16.Text = "Bumps"
+        Me.Label17.Font = New System.Drawing.Font("Georgia", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label17.Location = New System.Drawing.Point(280, 23)
+        Me.Label17.Name = "Label17"
+        Me.Label17.Size = New System.Drawing.Size(65, 18)
+        Me.Label17.TabIndex = 25
+        Me.Label17.Text = "Score"
+        Me.Label17.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.Label18.AutoSize = True
+        Me.Label18.Location = New System.Drawing.Point(105, 23)
+        Me.Label18.Name = "Label18"
+        Me.Label18.Size = New System.Drawing.Size(55, 18)
+        Me.Label18.TabIndex = 24
+        Me.Label18.Text = "Woods"
+        Me.Label19.AutoSize = True
+        Me.Label19.Location = New System.Drawing.Point(197, 23)
+        Me.Label19.Name = "Label19"
+        Me.Label19.Size = New System.Drawing.Size(50, 18)
+        Me.Label19.TabIndex = 23
+        Me.Label19.Text = "Lones"
+        Me.lblTotalFeePartner.BackColor = System.Drawing.Color.LightGray
+        Me.lblTotalFeePartner.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblTotalFeePartner.Font = New System.Drawing.Font("Georgia", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTotalFeePartner.ForeColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.lblTotalFeePartner.Location = New System.Drawing.Point(11, 48)
+        Me.lblTotalFeePartner.Name = "lblTotalFeePartner"
+        Me.lblTotalFeePartner.Size = New System.Drawing.Size(175, 38)
+        Me.lblTotalFeePartner.TabIndex = 25
+        Me.lblTotalFeePartner.Text = "lblTotalFeePartner"
+        Me.lblTotalFeePartner.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.checkPaidPartner.AutoSize = True
+        Me.checkPaidPartner.Location = New System.Drawing.Point(69, 23)
+        Me.checkPaidPartner.Name = "checkPaidPartner"
+        Me.checkPaidPartner.Size = New System.Drawing.Size(58, 22)
+        Me.checkPaidPartner.TabIndex = 0
+        Me.checkPaidPartner.Text = "Paid"
+        Me.checkPaidPartner.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.checkPaidPartner.UseVisualStyleBackColor = True
+        Me.frmPartner.Controls.Add(Me.GroupBox4)
+        Me.frmPartner.Controls.Add(Me.boxCumPartner)
+        Me.frmPartner.Controls.Add(Me.frmPartnerScore)
+        Me.frmPartner.Location = New System.Drawing.Point(14, 174)
+        Me.frmPartner.Name = "frmPartner"
+        Me.frmPartner.Size = New System.Drawing.Size(1163, 125)
+        Me.frmPartner.TabIndex = 29
+        Me.frmPartner.TabStop = False
+        Me.frmPartner.Visible = False
+        Me.GroupBox4.Controls.Add(Me.lblTotalFeePartner)
+        Me.GroupBox4.Controls.Add(Me.checkPaidPartner)
+        Me.GroupBox4.Font = New System.Drawing.Font("Georgia", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GroupBox4.Location = New System.Drawing.Point(961, 19)
+        Me.GroupBox4.Name = "GroupBox4"
+        Me.GroupBox4.Size = New System.Drawing.Size(196, 95)
+        Me.GroupBox4.TabIndex = 22
+        Me.GroupBox4.TabStop = False
+        Me.GroupBox4.Text = "Owe"
+        Me.lblOppo1Name.BackColor = System.Drawing.Color.LightGray
+        Me.lblOppo1Name.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblOppo1Name.Font = New System.Drawing.Font("Georgia", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblOppo1Name.Location = New System.Drawing.Point(9, 48)
+        Me.lblOppo1Name.Name = "lblOppo1Name"
+        Me.lblOppo1Name.Size = New System.Drawing.Size(499, 39)
+        Me.lblOppo1Name.TabIndex = 1
+        Me.lblOppo1Name.Text = "lblOppo1Name"
+        Me.lblOppo1Name.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.Label28.AutoSize = True
+        Me.Label28.Location = New System.Drawing.Point(522, 23)
+        Me.Label28.Name = "Label28"
+        Me.Label28.Size = New System.Drawing.Size(47, 18)
+        Me.Label28.TabIndex = 22
+        Me.Label28.Text = "Score"
+        Me.Label31.AutoSize = True
+        Me.Label31.Location = New System.Drawing.Point(9, 23)
+        Me.Label31.Name = "Label31"
+        Me.Label31.Size = New System.Drawing.Size(50, 18)
+        Me.Label31.TabIndex = 12
+        Me.Label31.Text = "Name"
+        Me.lblOppo2Name.BackColor = System.Drawing.Color.LightGray
+        Me.lblOppo2Name.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblOppo2Name.Font = New System.Drawing.Font("Georgia", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblOppo2Name.Location = New System.Drawing.Point(9, 128)
+        Me.lblOppo2Name.Name = "lblOppo2Name"
+        Me.lblOppo2Name.Size = New System.Drawing.Size(499, 39)
+        Me.lblOppo2Name.TabIndex = 25
+        Me.lblOppo2Name.Text = "lblOppo2Name"
+        Me.lblOppo2Name.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.ComboScoreOppo2.DropDownHeight = 315
+        Me.ComboScoreOppo2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboScoreOppo2.Font = New System.Drawing.Font("Georgia", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ComboScoreOppo2.FormattingEnabled = True
+        Me.ComboScoreOppo2.IntegralHeight = False
+        Me.ComboScoreOppo2.Location = New System.Drawing.Point(513, 128)
+        Me.ComboScoreOppo2.Name = "ComboScoreOppo2"
+        Me.ComboScoreOppo2.Size = New System.Drawing.Size(64, 39)
+        Me.ComboScoreOppo2.TabIndex = 1
+        Me.ComboScoreOppo1.DropDownHeight = 315
+        Me.ComboScoreOppo1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboScoreOppo1.Font = New System.Drawing.Font("Georgia", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ComboScoreOppo1.FormattingEnabled = True
+        Me.ComboScoreOppo1.IntegralHeight = False
+        Me.ComboScoreOppo1.Location = New System.Drawing.Point(513, 48)
+        Me.ComboScoreOppo1.Name = "ComboScoreOppo1"
+        Me.ComboScoreOppo1.Size = New System.Drawing.Size(64, 39)
+        Me.ComboScoreOppo1.TabIndex = 0
+        Me.Label34.AutoSize = True
+        Me.Label34.Location = New System.Drawing.Point(522, 102)
+        Me.Label34.Name = "Label34"
+        Me.Label34.Size = New System.Drawing.Size(47, 18)
+        Me.Label34.TabIndex = 31
+        Me.Label34.Text = "Score"
+        Me.lvLoneView.Font = New System.Drawing.Font("Georgia", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lvLoneView.Location = New System.Drawing.Point(6, 20)
+        Me.lvLoneView.MultiSelect = False
+        Me.lvLoneView.Name = "lvLoneView"
+        Me.lvLoneView.ShowItemToolTips = True
+        Me.lvLoneView.Size = New System.Drawing.Size(572, 162)
+        Me.lvLoneView.TabIndex = 0
+        Me.lvLoneView.UseCompatibleStateImageBehavior = False
+        Me.lvLoneView.View = System.Windows.Forms.View.Details
+        Me.GroupBox13.BackColor = System.Drawing.Color.Transparent
+        Me.GroupBox13.Controls.Add(Me.lvLoneView)
+        Me.GroupBox13.Font = New System.Drawing.Font("Georgia", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GroupBox13.Location = New System.Drawing.Point(576, 6)
+        Me.GroupBox13.Name = "GroupBox13"
+        Me.GroupBox13.Size = New System.Drawing.Size(584, 188)
+        Me.GroupBox13.TabIndex = 3
+        Me.GroupBox13.TabStop = False
+        Me.GroupBox13.Text = "Jackpot Winners"
+        Me.lvTourneyPayout.Location = New System.Drawing.Point(6, 22)
+        Me.lvTourneyPayout.MultiSelect = False
+        Me.lvTourneyPayout.Name = "lvTourneyPayout"
+        Me.lvTourneyPayout.Size = New System.Drawing.Size(209, 230)
+        Me.lvTourneyPayout.TabIndex = 0
+        Me.lvTourneyPayout.UseCompatibleStateImageBehavior = False
+        Me.lvTourneyPayout.View = System.Windows.Forms.View.Details
+        Me.GroupBox17.Controls.Add(Me.lvTourneyPayout)
+        Me.GroupBox17.Font = New System.Drawing.Font("Georgia", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GroupBox17.Location = New System.Drawing.Point(577, 200)
+        Me.GroupBox17.Name = "GroupBox17"
+        Me.GroupBox17.Size = New System.Drawing.Size(221, 261)
+        Me.GroupBox17.TabIndex = 5
+        Me.GroupBox17.TabStop = False
+        Me.GroupBox17.Text = "Tournament Payout"
+        Me.lblResultJackpot.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblResultJackpot.Font = New System.Drawing.Font("Georgia", 18.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblResultJackpot.Location = New System.Drawing.Point(6, 59)
+        Me.lblResultJackpot.Name = "lblResultJackpot"
+        Me.lblResultJackpot.Size = New System.Drawing.Size(330, 37)
+        Me.lblResultJackpot.TabIndex = 14
+        Me.lblResultJackpot.Text = "lblResultJackpot"
+        Me.lblResultJackpot.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblResultsJackpot.Font = New System.Drawing.Font("Georgia", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblResultsJackpot.Location = New System.Drawing.Point(6, 18)
+        Me.lblResultsJackpot.Name = "lblResultsJackpot"
+        Me.lblResultsJackpot.Size = New System.Drawing.Size(330, 25)
+        Me.lblResultsJackpot.TabIndex = 9
+        Me.lblResultsJackpot.Text = "Bump Jackpot"
+        Me.lblResultsJackpot.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.Label33.AutoSize = True
+        Me.Label33.Font = New System.Drawing.Font("Georgia", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label33.Location = New System.Drawing.Point(212, -36)
+        Me.Label33.Name = "Label33"
+        Me.Label33.Size = New System.Drawing.Size(17, 16)
+        Me.Label33.TabIndex = 13
+        Me.Label33.Text = "="
+        Me.Label30.AutoSize = True
+        Me.Label30.Font = New System.Drawing.Font("Georgia", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label30.Location = New System.Drawing.Point(130, -36)
+        Me.Label30.Name = "Label30"
+        Me.Label30.Size = New System.Drawing.Size(21, 16)
+        Me.Label30.TabIndex = 11
+        Me.Label30.Text = "@"
+        Me.Label29.AutoSize = True
+        Me.Label29.Location = New System.Drawing.Point(-2, -36)
+        Me.Label29.Name = "Label29"
+        Me.Label29.Size = New System.Drawing.Size(62, 18)
+        Me.Label29.TabIndex = 10
+        Me.Label29.Text = "Bumps:"
+        Me.lvJackpotDetail.Location = New System.Drawing.Point(7, 22)
+        Me.lvJackpotDetail.MultiSelect = False
+        Me.lvJackpotDetail.Name = "lvJackpotDetail"
+        Me.lvJackpotDetail.Size = New System.Drawing.Size(343, 99)
+        Me.lvJackpotDetail.TabIndex = 0
+        Me.lvJackpotDetail.UseCompatibleStateImageBehavior = False
+        Me.lvJackpotDetail.View = System.Windows.Forms.View.Details
+        Me.GroupBox3.Controls.Add(Me.lblResultJackpot)
+        Me.GroupBox3.Controls.Add(Me.lblResultsJackpot)
+        Me.GroupBox3.Controls.Add(Me.Label33)
+        Me.GroupBox3.Controls.Add(Me.Label30)
+        Me.GroupBox3.Controls.Add(Me.Label29)
+        Me.GroupBox3.Location = New System.Drawing.Point(8, 131)
+        Me.GroupBox3.Name = "GroupBox3"
+        Me.GroupBox3.Size = New System.Drawing.Size(342, 121)
+        Me.GroupBox3.TabIndex = 1
+        Me.GroupBox3.TabStop = False
+        Me.GroupBox16.Controls.Add(Me.lvJackpotDetail)
+        Me.GroupBox16.Controls.Add(Me.GroupBox3)
+        Me.GroupBox16.Font = New System.Drawing.Font("Georgia", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GroupBox16.Location = New System.Drawing.Point(804, 200)
+        Me.GroupBox16.Name = "GroupBox16"
+        Me.GroupBox16.Size = New System.Drawing.Size(356, 261)
+        Me.GroupBox16.TabIndex = 6
+        Me.GroupBox16.TabStop = False
+        Me.GroupBox16.Text = "Jackpot Details"
+        Me.tbWinner.BackColor = System.Drawing.Color.Transparent
+        Me.tbWinner.Controls.Add(Me.GroupBox16)
+        Me.tbWinner.Controls.Add(Me.GroupBox17)
+        Me.tbWinner.Controls.Add(Me.GroupBox13)
+        Me.tbWinner.Controls.Add(Me.GroupBox14)
+        Me.tbWinner.Location = New System.Drawing.Point(4, 43)
+        Me.tbWinner.Name = "tbWinner"
+        Me.tbWinner.Padding = New System.Windows.Forms.Padding(3)
+        Me.tbWinner.Size = New System.Drawing.Size(1166, 462)
+        Me.tbWinner.TabIndex = 0
+        Me.tbWinner.Text = "         Winners       "
+        Me.TabCtrlWinners.Appearance = System.Windows.Forms.TabAppearance.Buttons
+        Me.TabCtrlWinners.Controls.Add(Me.tbWinner)
+        Me.TabCtrlWinners.Controls.Add(Me.tbBumps)
+        Me.TabCtrlWinners.Controls.Add(Me.tbLotto)
+        Me.TabCtrlWinners.Font = New System.Drawing.Font("Georgia", 20.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TabCtrlWinners.Location = New System.Drawing.Point(6, 6)
+        Me.TabCtrlWinners.Name = "TabCtrlWinners"
+        Me.TabCtrlWinners.SelectedIndex = 0
+        Me.TabCtrlWinners.Size = New System.Drawing.Size(1174, 509)
+        Me.TabCtrlWinners.TabIndex = 5
+        Me.tbResults.Controls.Add(Me.TabCtrlWinners)
+        Me.tbResults.Location = New System.Drawing.Point(4, 38)
+        Me.tbResults.Name = "tbResults"
+        Me.tbResults.Padding = New System.Windows.Forms.Padding(3)
+        Me.tbResults.Size = New System.Drawing.Size(1191, 521)
+        Me.tbResults.TabIndex = 4
+        Me.tbResults.Text = "  Results  "
+        Me.tbResults.ToolTipText = "Show Results"
+        Me.tbResults.UseVisualStyleBackColor = True
+        Me.Label7.Font = New System.Drawing.Font("Georgia", 18.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label7.Location = New System.Drawing.Point(348, 12)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(181, 31)
+        Me.Label7.TabIndex = 28
+        Me.Label7.Text = "Select Round:"
+        Me.Label7.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.cmdMoreLess.Location = New System.Drawing.Point(14, 8)
+        Me.cmdMoreLess.Name = "cmdMoreLess"
+        Me.cmdMoreLess.Size = New System.Drawing.Size(228, 39)
+        Me.cmdMoreLess.TabIndex = 0
+        Me.cmdMoreLess.Text = "&Show Less"
+        Me.cmdMoreLess.UseVisualStyleBackColor = True
+        Me.comboSelectRnd.DropDownHeight = 315
+        Me.comboSelectRnd.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.comboSelectRnd.Font = New System.Drawing.Font("Georgia", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.comboSelectRnd.FormattingEnabled = True
+        Me.comboSelectRnd.IntegralHeight = False
+        Me.comboSelectRnd.Location = New System.Drawing.Point(531, 8)
+        Me.comboSelectRnd.Name = "comboSelectRnd"
+        Me.comboSelectRnd.Size = New System.Drawing.Size(64, 39)
+        Me.comboSelectRnd.TabIndex = 1
+        Me.lblScoresEmail.AutoSize = True
+        Me.lblScoresEmail.Location = New System.Drawing.Point(632, 300)
+        Me.lblScoresEmail.Name = "lblScoresEmail"
+        Me.lblScoresEmail.Size = New System.Drawing.Size(374, 29)
+        Me.lblScoresEmail.TabIndex = 11
+        Me.lblScoresEmail.TabStop = True
+        Me.lblScoresEmail.Text = "Comments: info@scorekeeper.example"
+        Me.EuchreDudeScores.Enabled = False
+        Me.EuchreDudeScores.Image = CType(resources.GetObject("EuchreDudeScores.Image"), System.Drawing.Image)
+        Me.EuchreDudeScores.InitialImage = CType(resources.GetObject("EuchreDudeScores.InitialImage"), System.Drawing.Image)
+        Me.EuchreDudeScores.Location = New System.Drawing.Point(517, 248)
+        Me.EuchreDudeScores.Name = "EuchreDudeScores"
+        Me.EuchreDudeScores.Size = New System.Drawing.Size(138, 265)
+        Me.EuchreDudeScores.SizeMode = System.Windows.Forms.PictureBoxSizeMode.CenterImage
+        Me.EuchreDudeScores.TabIndex = 9
+        Me.EuchreDudeScores.TabStop = False
+        Me.lblScoreVersion.BackColor = System.Drawing.Color.Silver
+        Me.lblScoreVersion.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblScoreVersion.Font = New System.Drawing.Font("Georgia", 18.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblScoreVersion.ForeColor = System.Drawing.Color.DarkRed
+        Me.lblScoreVersion.Location = New System.Drawing.Point(699, 346)
+        Me.lblScoreVersion.Name = "lblScoreVersion"
+        Me.lblScoreVersion.Size = New System.Drawing.Size(205, 34)
+        Me.lblScoreVersion.TabIndex = 32
+        Me.lblScoreVersion.Text = "Version 3.0"
+        Me.lblScoreVersion.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblTotalRounds.Font = New System.Drawing.Font("Georgia", 18.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTotalRounds.Location = New System.Drawing.Point(961, 75)
+        Me.lblTotalRounds.Name = "lblTotalRounds"
+        Me.lblTotalRounds.Size = New System.Drawing.Size(57, 29)
+        Me.lblTotalRounds.TabIndex = 28
+        Me.lblTotalRounds.Text = "11"
+        Me.lblCurrentRound.Font = New System.Drawing.Font("Georgia", 18.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblCurrentRound.ForeColor = System.Drawing.Color.Blue
+        Me.lblCurrentRound.Location = New System.Drawing.Point(682, 75)
+        Me.lblCurrentRound.Name = "lblCurrentRound"
+        Me.lblCurrentRound.Size = New System.Drawing.Size(57, 29)
+        Me.lblCurrentRound.TabIndex = 26
+        Me.lblCurrentRound.Text = "1"
+        Me.Label54.AutoSize = True
+        Me.Label54.Font = New System.Drawing.Font("Georgia", 18.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label54.Location = New System.Drawing.Point(769, 75)
+        Me.Label54.Name = "Label54"
+        Me.Label54.Size = New System.Drawing.Size(187, 29)
+        Me.Label54.TabIndex = 27
+        Me.Label54.Text = "Total Rounds:"
+        Me.lbllblCurRound.AutoSize = True
+        Me.lbllblCurRound.Font = New System.Drawing.Font("Georgia", 18.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbllblCurRound.ForeColor = System.Drawing.Color.Blue
+        Me.lbllblCurRound.Location = New System.Drawing.Point(466, 75)
+        Me.lbllblCurRound.Name = "lbllblCurRound"
+        Me.lbllblCurRound.Size = New System.Drawing.Size(211, 29)
+        Me.lbllblCurRound.TabIndex = 25
+        Me.lbllblCurRound.Text = "Current Round:"
+        Me.lblTotalPlayers.Font = New System.Drawing.Font("Georgia", 18.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTotalPlayers.Location = New System.Drawing.Point(376, 75)
+        Me.lblTotalPlayers.Name = "lblTotalPlayers"
+        Me.lblTotalPlayers.Size = New System.Drawing.Size(57, 29)
+        Me.lblTotalPlayers.TabIndex = 24
+        Me.lblTotalPlayers.Text = "12"
+        Me.lblDashboardPlort.AutoSize = True
+        Me.lblDashboardPlort.Font = New System.Drawing.Font("Georgia", 18.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDashboardPlort.Location = New System.Drawing.Point(190, 75)
+        Me.lblDashboardPlort.Name = "lblDashboardPlort"
+        Me.lblDashboardPlort.Size = New System.Drawing.Size(181, 29)
+        Me.lblDashboardPlort.TabIndex = 23
+        Me.lblDashboardPlort.Text = "Total Players:"
+        Me.lblTourneyTitle.Font = New System.Drawing.Font("Georgia", 18.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTourneyTitle.Location = New System.Drawing.Point(181, 5)
+        Me.lblTourneyTitle.Name = "lblTourneyTitle"
+        Me.lblTourneyTitle.Size = New System.Drawing.Size(842, 35)
+        Me.lblTourneyTitle.TabIndex = 20
+        Me.lblTourneyTitle.Text = "Play Euchre and Play Often"
+        Me.lblTourneyTitle.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.GroupBox27.Controls.Add(Me.lblEstFinish)
+        Me.GroupBox27.Controls.Add(Me.lblEstFinishLabel)
+        Me.GroupBox27.Controls.Add(Me.lblCode)
+        Me.GroupBox27.Controls.Add(Me.cmdbannerStartTimer)
+        Me.GroupBox27.Controls.Add(Me.Label44)
+        Me.GroupBox27.Location = New System.Drawing.Point(1026, 0)
+        Me.GroupBox27.Name = "GroupBox27"
+        Me.GroupBox27.Size = New System.Drawing.Size(175, 100)
+        Me.GroupBox27.TabIndex = 18
+        Me.GroupBox27.TabStop = False
+        Me.lblEstFinish.Font = New System.Drawing.Font("Georgia", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblEstFinish.Location = New System.Drawing.Point(93, 74)
+        Me.lblEstFinish.Name = "lblEstFinish"
+        Me.lblEstFinish.Size = New System.Drawing.Size(70, 19)
+        Me.lblEstFinish.TabIndex = 5
+        Me.lblEstFinish.Text = "00:00"
+    End Sub
+
+End Class

@@ -1,0 +1,55 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tbPercent As TabPage
+    Friend WithEvents GroupBox6 As GroupBox
+    Friend WithEvents btnHelpPercent As Button
+    Friend WithEvents btnApply As Button
+    Friend WithEvents btnDefault As Button
+    Friend WithEvents ButtonCancel As Button
+    Friend WithEvents lblPercentExplain As Label
+    Friend WithEvents GroupBox10 As GroupBox
+    Friend WithEvents percentTotal01 As Label
+    Friend WithEvents percent0101 As NumericUpDown
+    Friend WithEvents GroupBox11 As GroupBox
+    Friend WithEvents percentTotal02 As Label
+    Friend WithEvents percent0202 As NumericUpDown
+    Friend WithEvents percent0201 As NumericUpDown
+    Friend WithEvents GroupBox12 As GroupBox
+    Friend WithEvents percentTotal08 As Label
+    Friend WithEvents percent0808 As NumericUpDown
+    Friend WithEvents percent0807 As NumericUpDown
+    Friend WithEvents percent0806 As NumericUpDown
+    Friend WithEvents percent0805 As NumericUpDown
+    Friend WithEvents percent0804 As NumericUpDown
+    Friend WithEvents percent0803 As NumericUpDown
+    Friend WithEvents percent0802 As NumericUpDown
+    Friend WithEvents percent0801 As NumericUpDown
+    Friend WithEvents GroupBox15 As GroupBox
+    Friend WithEvents percentTotal07 As Label
+    Friend WithEvents percent0707 As NumericUpDown
+    Friend WithEvents percent0706 As NumericUpDown
+    Friend WithEvents percent0705 As NumericUpDown
+    Friend WithEvents percent0704 As NumericUpDown
+    Friend WithEvents percent0703 As NumericUpDown
+    Friend WithEvents percent0702 As NumericUpDown
+    Friend WithEvents percent0701 As NumericUpDown
+    Friend WithEvents GroupBox18 As GroupBox
+    Friend WithEvents percentTotal06 As Label
+    Friend WithEvents percent0601 As NumericUpDown
+    Friend WithEvents percent0602 As NumericUpDown
+    Friend WithEvents percent0603 As NumericUpDown
+    Friend WithEvents percent0604 As NumericUpDown
+    Friend WithEvents percent0605 As NumericUpDown
+    Friend WithEvents percent0606 As NumericUpDown
+    Friend WithEvents GroupBox20 As GroupBox
+    Friend WithEvents percentTotal05 As Label
+    Friend WithEvents percent0501 As NumericUpDown
+    Friend WithEvents percent0502 As NumericUpDown
+    Friend WithEvents percent0503 As NumericUpDown
+    Friend WithEvents percent0504 As NumericUpDown
+    Friend WithEvents percent0505 As NumericUpDown
+    Friend WithEvents GroupBox29 As GroupBox
+    Friend WithEvents percentTotal04 As Label
+    Friend WithEvents percent0401 As NumericUpDown
+End Class

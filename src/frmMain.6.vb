@@ -1,0 +1,9 @@
+Imports System.Math
+Imports LeaderBoard.frmMain
+
+Partial Public Class frmMain
+
+    Inherits System.Windows.Forms.Form
+
+
+End Class

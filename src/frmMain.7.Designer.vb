@@ -1,0 +1,54 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents percent0402 As NumericUpDown
+    Friend WithEvents percent0403 As NumericUpDown
+    Friend WithEvents percent0404 As NumericUpDown
+    Friend WithEvents GroupBox30 As GroupBox
+    Friend WithEvents percentTotal03 As Label
+    Friend WithEvents percent0302 As NumericUpDown
+    Friend WithEvents percent0303 As NumericUpDown
+    Friend WithEvents percent0301 As NumericUpDown
+    Friend WithEvents tbAlias As TabPage
+    Friend WithEvents lvAlias As ListView
+    Friend WithEvents GroupBox19 As GroupBox
+    Friend WithEvents Label37 As Label
+    Friend WithEvents TextBox24 As TextBox
+    Friend WithEvents frmAlias As GroupBox
+    Friend WithEvents lblErrorMsg As Label
+    Friend WithEvents chkPaidAlias As CheckBox
+    Friend WithEvents txtAliasCtrl As TextBox
+    Friend WithEvents cmbPlayerName As ComboBox
+    Friend WithEvents lblPlayerAlias As Label
+    Friend WithEvents lblAliasNames As Label
+    Friend WithEvents tbRoster As TabPage
+    Friend WithEvents lblRosterId As Label
+    Friend WithEvents lbllblRosterId As Label
+    Friend WithEvents lblRosterPlayer As Label
+    Friend WithEvents comboRosterPlayer As ComboBox
+    Friend WithEvents lvRoster As ListView
+    Friend WithEvents tbLeaders As TabPage
+    Friend WithEvents boxSittingOut As GroupBox
+    Friend WithEvents lblSittingOutName3 As Label
+    Friend WithEvents lblSittingOutName2 As Label
+    Friend WithEvents lblSittingOutName1 As Label
+    Friend WithEvents lvLeaderView As ListView
+    Friend WithEvents tbScore As TabPage
+    Friend WithEvents frmPlayer As GroupBox
+    Friend WithEvents GroupBox8 As GroupBox
+    Friend WithEvents lblTotalFeePlayer As Label
+    Friend WithEvents checkPaidPlayer As CheckBox
+    Friend WithEvents GroupBox7 As GroupBox
+    Friend WithEvents lblTotalScorePlayer As Label
+    Friend WithEvents Label15 As Label
+    Friend WithEvents Label14 As Label
+    Friend WithEvents Label13 As Label
+    Friend WithEvents Label12 As Label
+    Friend WithEvents comboLonesPlayer As ComboBox
+    Friend WithEvents comboWoodsPlayer As ComboBox
+    Friend WithEvents comboBumpsPlayer As ComboBox
+    Friend WithEvents InnerBoxPlayer As GroupBox
+    Friend WithEvents lblScoresNeeded As Label
+    Friend WithEvents Label11 As Label
+    Friend WithEvents lblTable As Label
+End Class
