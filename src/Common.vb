@@ -199,6 +199,14 @@ Public Module Common
         em_TableMethod
     End Enum
 
+    ''' <summary>
+    ''' The values of Tournament.Lotto: Monthly (1) means the lotto is on.
+    ''' </summary>
+    Public Enum LottoSystem
+        None = 0
+        Monthly = 1
+    End Enum
+
     Public Enum ePayoutColumns
         po_Place
         po_Amount

@@ -38,7 +38,7 @@ Public Class cEnterMethod : Inherits cLeaderBase : Implements IDisposable
 
     Public Sub OptEnterMethodClick(index As Integer)
         ' The table label and combo are shown only in name mode.
-        If index = eEnterScoresMeths.emName Then
+        If index = eEnterMethod.em_NameMethod Then
             frmMain.lblTable.Visible = True
             frmMain.comboTableNumber.Visible = True
         Else
@@ -48,7 +48,7 @@ Public Class cEnterMethod : Inherits cLeaderBase : Implements IDisposable
 
 
         Select Case index
-            Case eEnterScoresMeths.emTable
+            Case eEnterMethod.em_TableMethod
                 TableContolState = prevControlState
                 Controller.Singleton.EnterScores.ScoreState = NameContolState
                 ' The current checkAll state is saved and the other saved one applied, so each
@@ -59,7 +59,7 @@ Public Class cEnterMethod : Inherits cLeaderBase : Implements IDisposable
                 ' Ends the name combo at the table combo's right edge. With name Left 10, table
                 ' Left 200 and Width 50, and score Left 260, the width is 240.
                 frmMain.comboPlayerName.Width = _MainFrm.comboScorePlayer.Left - _MainFrm.comboPlayerName.Left - (_MainFrm.comboScorePlayer.Left - (_MainFrm.comboTableNumber.Left + _MainFrm.comboTableNumber.Width))
-            Case eEnterScoresMeths.emName
+            Case eEnterMethod.em_NameMethod
                 NameContolState = prevControlState
                 Controller.Singleton.EnterScores.ScoreState = TableContolState
                 SaveNamesCheckAllSetting = _MainFrm.checkAll.CheckState

@@ -1820,7 +1820,7 @@ Public Class cEnterScores
                         _MainFrm.frmPartner.Visible = True
                         _MainFrm.lblScoreNotYetRecorded.Visible = False
                         _MainFrm.lblScoresEmail.Visible = True
-                        _MainFrm.BravaDorScores.Visible = False
+                        _MainFrm.EuchreDudeScores.Visible = False
                         _MainFrm.lblScoreVersion.Visible = True
                         ' IsGrowing records which way the cycle passes through hs_one. Coming from
                         ' hs_two it grows to hs_three; coming from hs_three it shrinks back to
@@ -1842,7 +1842,7 @@ Public Class cEnterScores
                         _MainFrm.frmPartner.Visible = False
                         _MainFrm.frmOpponent.Visible = False
                         _MainFrm.lblScoreNotYetRecorded.Visible = True
-                        _MainFrm.BravaDorScores.Visible = True
+                        _MainFrm.EuchreDudeScores.Visible = True
                         _MainFrm.lblScoresEmail.Visible = True
                         _MainFrm.lblScoreVersion.Visible = True
                         _MainFrm.cmdMoreLess.Text = "&Show Partner"
@@ -1860,7 +1860,7 @@ Public Class cEnterScores
                         _MainFrm.frmPartner.Visible = True
                         _MainFrm.lblScoreNotYetRecorded.Visible = False
                         _MainFrm.lblScoresEmail.Visible = False
-                        _MainFrm.BravaDorScores.Visible = False
+                        _MainFrm.EuchreDudeScores.Visible = False
                         _MainFrm.lblScoreVersion.Visible = False
                         _MainFrm.cmdMoreLess.Text = "&Hide Opponents"
                         ScoreState = Common.HideShowState.hs_one
@@ -1870,7 +1870,7 @@ Public Class cEnterScores
                 Select Case ScoreState
                     Case Common.HideShowState.hs_one, Common.HideShowState.hs_two
                         _MainFrm.lblScoresEmail.Visible = False
-                        _MainFrm.BravaDorScores.Visible = False
+                        _MainFrm.EuchreDudeScores.Visible = False
                         _MainFrm.lblScoreVersion.Visible = False
                         _MainFrm.frmPartner.Visible = False
                         _MainFrm.frmOpponent.Visible = False
@@ -1882,7 +1882,7 @@ Public Class cEnterScores
                         ScoreState = Common.HideShowState.hs_three
                     Case Common.HideShowState.hs_three
                         _MainFrm.lblScoresEmail.Visible = False
-                        _MainFrm.BravaDorScores.Visible = False
+                        _MainFrm.EuchreDudeScores.Visible = False
                         _MainFrm.lblScoreVersion.Visible = False
 
                         _MainFrm.frmOpponent.Visible = True

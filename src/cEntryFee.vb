@@ -392,8 +392,8 @@ Public Class cEntryFee
             For i = 0 To Controller.Singleton.Tournament.ExpenseCnt
                 ' A non-numeric entry keeps the slot's old value, which is still added to the
                 ' total below.
-                If IsNumeric(expenseForm.Expense(i)) Then
-                    Controller.Singleton.Tournament.Expense(i) = CDbl(expenseForm.Expense(i))
+                If IsNumeric(expenseForm(i)) Then
+                    Controller.Singleton.Tournament.Expense(i) = CDbl(expenseForm(i))
                 End If
                 Controller.Singleton.Tournament.Expenses =
                     Controller.Singleton.Tournament.Expenses + Controller.Singleton.Tournament.Expense(i)

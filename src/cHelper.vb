@@ -484,7 +484,7 @@ exitFunc:
     Public Sub DumpScoreColl()
 
         Dim key2 As String
-        For rnd = 1 To Controller.Singleton.Tournament.TotalRounds
+        For rnd As Integer = 1 To Controller.Singleton.Tournament.TotalRounds
             Dim key1 As String = Controller.SmartFormat(rnd)
             For plyr = 1 To Controller.Singleton.Tournament.TotalPlort
                 key2 = Controller.SmartFormat(plyr)
@@ -771,7 +771,7 @@ exitFunc:
         Dim key As String
         Try
             lone = 0
-            For rnd = 1 To Controller.Singleton.Tournament.CurrentRound
+            For rnd As Integer = 1 To Controller.Singleton.Tournament.CurrentRound
                 key = KeyBuilder(rnd, id)
                 If Controller.Singleton.ScoreColl.ExistsKey1(key) Then
                     score = Controller.Singleton.ScoreColl.getScore1(key)
@@ -796,7 +796,7 @@ exitFunc:
         Try
 
 
-            For rnd = 1 To Controller.Singleton.Tournament.CurrentRound
+            For rnd As Integer = 1 To Controller.Singleton.Tournament.CurrentRound
                 key = KeyBuilder(rnd, id)
                 If Controller.Singleton.ScoreColl.ExistsKey1(key) Then
                     score = Controller.Singleton.ScoreColl.getScore1(key)
@@ -1150,7 +1150,7 @@ exitFunc:
             ' Only the first dropped file is used, and the extension is compared without regard to
             ' case.
             If Path.GetExtension(files(0)).ToLower = "." & EXT.ToLower Then
-                LoadData(filePaths(0).ToString)
+                _MainFrm.LoadAndRestore(filePaths(0).ToString)
             Else
                 Call cTopMostMessageBox.Show("Warning!", "Only " & EXT & " files are supported!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End If

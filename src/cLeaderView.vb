@@ -355,7 +355,7 @@ Public Class cLeaderView
                 loneName = Singleton.PlayerList.getName(key)
                 loners(0) = key
                 loners(1) = loneName
-                loners(2) = Singleton.Jackpot.Item(z)
+                loners(2) = Singleton.Jackpot(z)
                 loners(3) = loneScoreRefID.value
                 If IsNumeric(loners(3)) Then
                     If CInt(loners(3)) > 0 Then
@@ -394,7 +394,7 @@ Public Class cLeaderView
         Dim i As Integer = 0
         ' Always renders 16 cards, indexes 0 to 15. A value of 0 shows the card back.
         Do
-            cardVal = Singleton.Tournament.Lotto_Cards(i)
+            cardVal = Singleton.Tournament.LottoCards(i)
             If cardVal = 0 Then
                 cardname = "CardBackRedSmall.png"
             Else

@@ -111,7 +111,7 @@ Public Class cPayoutState : Implements IDisposable
 
     Private Sub Tooltips()
         Try
-            For i As Integer = 0 To MAXNUMOFPAYOUTS - 1
+            For i As Integer = 0 To MAX_PAYOUTS - 1
                 _Tooltip.SetToolTip(_nmPayoutList(i), "Enter Payout Data")
             Next
             _Tooltip.SetToolTip(Me._MainFrm.btnExpenses, "Enter Expenses via worksheet")
@@ -258,13 +258,13 @@ Public Class cPayoutState : Implements IDisposable
 
     Default Public Property percentText(index As Integer) As String
         Get
-            If index >= 0 And index <= MAXNUMOFPAYOUTS - 1 Then
+            If index >= 0 And index <= MAX_PAYOUTS - 1 Then
                 Return _PercentLabelList(index).Text
             End If
             Return Nothing
         End Get
         Set(value As String)
-            If index >= 0 And index <= MAXNUMOFPAYOUTS - 1 Then
+            If index >= 0 And index <= MAX_PAYOUTS - 1 Then
                 ' Shown as a whole percent with "%". Out-of-range indexes are ignored, and the
                 ' getter returns Nothing for them.
                 _PercentLabelList(index).Text = String.Format("{0:0}%", CvrtIntFromPercent(value))
@@ -274,13 +274,13 @@ Public Class cPayoutState : Implements IDisposable
 
     Public Property nmPayout(index As Integer) As cnumupdwn100
         Get
-            If index >= 0 And index <= MAXNUMOFPAYOUTS - 1 Then
+            If index >= 0 And index <= MAX_PAYOUTS - 1 Then
                 Return _nmPayoutList(index)
             End If
             Return Nothing
         End Get
         Set(ctrl As cnumupdwn100)
-            If index >= 0 And index <= MAXNUMOFPAYOUTS - 1 Then
+            If index >= 0 And index <= MAX_PAYOUTS - 1 Then
                 _nmPayoutList(index) = ctrl
             End If
         End Set
@@ -501,7 +501,7 @@ Public Class cPayoutState : Implements IDisposable
     Private Sub UpdateValues(ByVal index As Integer, ByVal percent As Decimal)
         Dim payout As Decimal
         Try
-            If index >= 0 AndAlso index <= MAXNUMOFPAYOUTS - 1 Then
+            If index >= 0 AndAlso index <= MAX_PAYOUTS - 1 Then
                 If HaveData() Then
                     ' Payout is a percentage of the total. For example, 650 x 30 / 100 = 195. The
                     ' control then shows PayoutValue, which can differ from the stored amount when
@@ -831,7 +831,7 @@ Public Class cPayoutState : Implements IDisposable
     Private Function UpdatePayout(ByVal index As Integer) As Boolean
         UpdatePayout = False
         Try
-            If index >= 0 And index <= MAXNUMOFPAYOUTS - 1 Then
+            If index >= 0 And index <= MAX_PAYOUTS - 1 Then
                 Dim tmpCnt As Integer = PayoutCnt - 1
                 _PayoutObj(tmpCnt, index, True) = nmPayout(index).Value
             End If
@@ -1007,7 +1007,7 @@ Public Class cPayoutState : Implements IDisposable
         PayoutValue = 0
         Dim payout As Decimal = 0
         Try
-            If index >= 0 And index <= MAXNUMOFPAYOUTS - 1 Then
+            If index >= 0 And index <= MAX_PAYOUTS - 1 Then
                 Dim tmpCnt As Integer = PayoutCnt - 1
                 payout = _PayoutObj(tmpCnt, index, dropCents)
             End If
@@ -1024,7 +1024,7 @@ Public Class cPayoutState : Implements IDisposable
             sumPayouts = 0
             ' Sums every box, not just the active ones. This relies on EnablePayouts having zeroed
             ' the places beyond PayoutCnt.
-            For pay As Integer = 0 To MAXNUMOFPAYOUTS - 1
+            For pay As Integer = 0 To MAX_PAYOUTS - 1
                 sumPayouts += Roundit(_nmPayoutList(pay).Value)
             Next
 
@@ -1098,7 +1098,7 @@ Public Class cPayoutState : Implements IDisposable
     Private Sub SetPayoutCtrlState(ByVal index As Integer, ByVal state As Boolean)
         Dim enabled As Boolean = True
         Try
-            If index >= 0 And index <= MAXNUMOFPAYOUTS - 1 Then
+            If index >= 0 And index <= MAX_PAYOUTS - 1 Then
                 If state = True Then
                     If Not HaveData() Then
                         enabled = False
@@ -1133,7 +1133,7 @@ Public Class cPayoutState : Implements IDisposable
             _bLoadingPayouts = True
             ' Unused places are zeroed. sumPayouts adds all eight boxes, so the remaining payout
             ' stays correct only if these boxes hold 0.
-            For i As Integer = start To MAXNUMOFPAYOUTS - 1
+            For i As Integer = start To MAX_PAYOUTS - 1
                 _nmPayoutList(i).BackColor = COLORTEXTBOX
                 SetPayoutCtrlState(i, False)
                 _nmPayoutList(i).Value = 0
@@ -1158,7 +1158,7 @@ Public Class cPayoutState : Implements IDisposable
             If mblnFormActivated Then
                 If HaveData() Then
                     ' With a payout count of 0, pCnt is -1 and nothing is loaded.
-                    If pCnt >= 0 And pCnt <= MAXNUMOFPAYOUTS - 1 Then
+                    If pCnt >= 0 And pCnt <= MAX_PAYOUTS - 1 Then
                         tmpCnt = PayoutCnt - 1
                         _bLoadingPayouts = True
                         Dim totalPayoutValue As Double = CDec(TotalPayout.Text)

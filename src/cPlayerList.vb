@@ -15,7 +15,7 @@ Public Class cPlayerList
         End Get
     End Property
 
-    Public Shadows Function Add(name As String, id As Object, plAlias As String, paid As Integer) As Boolean
+    Public Overloads Function Add(name As String, id As Object, plAlias As String, paid As Integer) As Boolean
         Dim result As Boolean = True
         Try
             If TypeOf (id) Is String Then

@@ -1226,7 +1226,7 @@ Public Class cSingleton
             SortedScores.Clear()
             For rank = 1 To Tournament.TotalPlort
                 score = 0
-                For rnd = 1 To Tournament.CurrentRound
+                For rnd As Integer = 1 To Tournament.CurrentRound
                     Dim rndPlrRnk As String = Helper.KeyBuilder(rnd, rank, "")
                     If ScoreColl.ExistsKey1(rndPlrRnk) Then
                         score += ScoreColl.getScore1(rndPlrRnk)

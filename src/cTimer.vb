@@ -216,8 +216,9 @@ Public Class cTimer
         _MainFrm.lblPauseElapsed.BackColor = System.Drawing.SystemColors.Window
 
         _MainFrm.cmdPause.Enabled = True
-        ' This shows only the time of day (vbLongTime), not the date.
-        _MainFrm.dtStartTime.Text = FormatDateTime(Date.Now, vbLongTime)
+        ' The picker shows only the time of day; Value is set directly, since Mono's picker
+        ' rejects a time string put in Text.
+        _MainFrm.dtStartTime.Value = Date.Now
         _MainFrm.cmdTourneyStart.Text = "&Stop"
         _MainFrm.TourneyTimer.Enabled = True
 

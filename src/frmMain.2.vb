@@ -86,7 +86,7 @@ Partial Public Class frmMain
                 ' uppercase characters. For example, "C:\t\a.xyz" gives ".XYZ".
                 If FileExists(cmdLine) AndAlso UCase(Strings.Right(cmdLine, 4)) = "." & EXT Then
 
-                    ResetAndLoad(cmdLine)
+                    LoadAndRestore(cmdLine)
 
                 End If
 
@@ -145,13 +145,21 @@ Partial Public Class frmMain
 
     Private Sub cmdLoad_Click(sender As Object, e As EventArgs) Handles cmdLoad.Click
 
-        If LoadData("") Then
-
-            ControlsRestore(Me, Me.Controls)
-        End If
-
+        LoadAndRestore("")
 
     End Sub
+
+    ''' <summary>
+    ''' Loads a tournament through LoadData (an empty filename asks for the file) and, after a
+    ''' successful load, gives back the controls that frmMain_Load disabled with ControlsSave.
+    ''' </summary>
+    Public Function LoadAndRestore(filename As String) As Boolean
+        If LoadData(filename) Then
+            ControlsRestore(Me, Me.Controls)
+            Return True
+        End If
+        Return False
+    End Function
 
     ''' <summary>
     ''' An empty filename makes the user pick a file through GetXMLFile. Returns True only when the
@@ -707,7 +715,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub lblLorroren_Leader_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lblLorroren_Leader.LinkClicked
+    Private Sub lblLorroren_Leader_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lblLorroren_Leader.LinkClicked, lblEuchrepad_Leader.LinkClicked
         ' Opens whatever the link's LinkData holds with its default handler. There is no error
         ' handling here, unlike the mail links.
         Process.Start(e.Link.LinkData.ToString)

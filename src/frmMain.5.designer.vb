@@ -158,7 +158,7 @@ Partial Class frmMain
         Me.tbScore.Controls.Add(Me.cmdMoreLess)
         Me.tbScore.Controls.Add(Me.comboSelectRnd)
         Me.tbScore.Controls.Add(Me.lblScoresEmail)
-        Me.tbScore.Controls.Add(Me.BravaDorScores)
+        Me.tbScore.Controls.Add(Me.EuchreDudeScores)
         Me.tbScore.Controls.Add(Me.lblScoreVersion)
         Me.tbScore.Location = New System.Drawing.Point(4, 38)
         Me.tbScore.Name = "tbScore"
@@ -528,6 +528,7 @@ Partial Class frmMain
         '
         'frmMain
         '
+        Me.AllowDrop = True
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(1204, 712)
@@ -564,7 +565,7 @@ Partial Class frmMain
         Me.tbBumps.ResumeLayout(False)
         Me.tbTimer.ResumeLayout(False)
         Me.tbTimer.PerformLayout()
-        CType(Me.BravaDorTimer, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.EuchreDudeTimer, System.ComponentModel.ISupportInitialize).EndInit()
         Me.GroupBox1.ResumeLayout(False)
         Me.GroupBox1.PerformLayout()
         CType(Me.LottoCard02, System.ComponentModel.ISupportInitialize).EndInit()
@@ -605,7 +606,7 @@ Partial Class frmMain
         Me.tbWinner.ResumeLayout(False)
         Me.TabCtrlWinners.ResumeLayout(False)
         Me.tbResults.ResumeLayout(False)
-        CType(Me.BravaDorScores, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.EuchreDudeScores, System.ComponentModel.ISupportInitialize).EndInit()
         Me.GroupBox27.ResumeLayout(False)
         Me.GroupBox27.PerformLayout()
         Me.GroupBox23.ResumeLayout(False)

@@ -10,6 +10,7 @@ Partial Class frmMain
     Friend WithEvents RadioButton2 As RadioButton
     Friend WithEvents optEnterMethodDebug As RadioButton
     Friend WithEvents BravaDorTimer As PictureBox
+    Friend WithEvents EuchreDudeTimer As PictureBox
     Friend WithEvents GroupBox1 As GroupBox
     Friend WithEvents dtStartTime As DateTimePicker
     Friend WithEvents Label4 As Label

@@ -39,6 +39,17 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        ''' <summary>
+        ''' Mono writes every setting that was not assigned in this run as an empty value, so each
+        ''' value is assigned to itself before it is saved.
+        ''' </summary>
+        Public Overrides Sub Save()
+            For Each value As Global.System.Configuration.SettingsPropertyValue In Me.PropertyValues
+                value.PropertyValue = value.PropertyValue
+            Next
+            MyBase.Save()
+        End Sub
         
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _

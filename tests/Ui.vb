@@ -1,0 +1,84 @@
+Imports System.Collections.Concurrent
+Imports System.Runtime.ExceptionServices
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs each test body on one UI thread, as the program runs its forms (the default form
+''' instances belong to that thread), and answers the modal dialogs the program shows so that
+''' none blocks the run. Each dialog's title is kept in Shown.
+''' </summary>
+Public Module Ui
+    Public ReadOnly Shown As New List(Of String)
+    ''' <summary>The button text a dialog is answered with, when it has that button.</summary>
+    Public Answer As String = "OK"
+
+    Private ReadOnly Work As New BlockingCollection(Of Action)
+    Private UiThread As Thread
+    Private Closer As System.Windows.Forms.Timer
+
+    Public Sub Run(body As Action)
+        SyncLock Work
+            If UiThread Is Nothing Then
+                UiThread = New Thread(AddressOf PumpLoop)
+                UiThread.SetApartmentState(ApartmentState.STA)
+                UiThread.IsBackground = True
+                UiThread.Start()
+            End If
+        End SyncLock
+        Dim failure As ExceptionDispatchInfo = Nothing
+        Using done As New ManualResetEventSlim()
+            Work.Add(Sub()
+                         Try
+                             Shown.Clear()
+                             Answer = "OK"
+                             body()
+                         Catch ex As Exception
+                             failure = ExceptionDispatchInfo.Capture(ex)
+                         Finally
+                             done.Set()
+                         End Try
+                     End Sub)
+            done.Wait()
+        End Using
+        If failure IsNot Nothing Then failure.Throw()
+    End Sub
+
+    Private Sub PumpLoop()
+        Closer = New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler Closer.Tick, AddressOf AnswerDialogs
+        Closer.Start()
+        For Each body In Work.GetConsumingEnumerable()
+            body()
+        Next
+    End Sub
+
+    Private Sub AnswerDialogs(sender As Object, e As EventArgs)
+        For Each dialog In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+            Dim message = dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Shown.Add(dialog.Text & If(message Is Nothing, "", ": " & CStr(message.GetValue(dialog))))
+            Dim buttons = dialog.Controls.OfType(Of Button)().ToList()
+            Dim choice = buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = Answer)
+            If choice Is Nothing Then choice = buttons.FirstOrDefault()
+            If choice IsNot Nothing Then choice.PerformClick() Else dialog.Close()
+        Next
+    End Sub
+
+    ''' <summary>The program's main form, shown, with the sample tournament loaded as the command line loads it.</summary>
+    Public Function LoadSample() As LeaderBoard.frmMain
+        Dim main = Global.LeaderBoard.My.MyProject.Forms.frmMain
+        main.Show()
+        Controller.DataFileLoaded = False
+        Assert.True(main.LoadAndRestore(SamplePath()))
+        Return main
+    End Function
+
+    Public Function SamplePath() As String
+        Dim dir = AppDomain.CurrentDomain.BaseDirectory
+        Do Until File.Exists(Path.Combine(dir, "stubs", "Sample.EPC"))
+            dir = Path.GetDirectoryName(dir.TrimEnd(Path.DirectorySeparatorChar))
+        Loop
+        Return Path.Combine(dir, "stubs", "Sample.EPC")
+    End Function
+End Module
