@@ -581,8 +581,14 @@ Public Module Common
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Numbers the message and adds it to the debug list and the log file.
+    ''' </summary>
     Public Sub logMsg(msg As String)
-
+        LogLineNum += 1
+        Dim logline As String = String.Format("{0}: {1}", LogLineNum, msg)
+        frmMain.lbDebug.Items.Add(logline)
+        WriteLog(logline)
     End Sub
     Public Sub htmlTimerState(state As Boolean)
         frmMain.HTML_Timer.Enabled = state

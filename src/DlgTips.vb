@@ -126,9 +126,9 @@ Public Class DlgTips
     Public Sub FileToArray()
         Try
             Dim index As Integer = 0
-            Dim thisAssembly = Assembly.GetEntryAssembly()
+            Dim thisAssembly = GetType(DlgTips).Assembly
             Dim strAppName As String = thisAssembly.GetName().Name.ToString()
-            ' The resource name is the entry assembly's name followed by ".TipOfTheDay.txt".
+            ' The resource name is the program assembly's name followed by ".TipOfTheDay.txt".
             Dim stream = thisAssembly.GetManifestResourceStream(strAppName & ".TipOfTheDay.txt")
             If (stream IsNot Nothing) Then
                 Using sr As New StreamReader(stream)

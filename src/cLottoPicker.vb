@@ -152,12 +152,14 @@ Public Class cLottoPicker
     Private Sub GetCurrentImages()
         Dim ndx As Integer = 0
 
-        ' Restores the pictures from the cards held by the tournament. A value of 0 is an undrawn
-        ' slot and shows the card back.
+        ' Restores the pictures and the picked flags from the cards held by the tournament, which
+        ' a loaded file fills after the picker was built. A value of 0 is an undrawn slot and
+        ' shows the card back.
         For Each cardValue As Integer In Controller.Singleton.Tournament.LottoCards
             If (cardValue = 0) Then
                 _PictureBoxCtrls.Item(ndx).Image = ImgList.Images.Item("CardBackRedSmall.png")
             Else
+                aPickedCards(cardValue) = True
                 _PictureBoxCtrls.Item(ndx).Image = ImgList.Images.Item(Common.GetImageName(cardValue, "Small.png"))
             End If
             ndx += 1

@@ -1261,6 +1261,6 @@ Public Class cSingleton
 #End Region
 
     Public Sub logMsg(msg As String)
-
+        Common.logMsg(msg)
     End Sub
 End Class
