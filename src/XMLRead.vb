@@ -17,6 +17,8 @@ Public Class XMLRead
             ' The original file is parsed first and its TournamentInfo is applied before the
             ' recovery check. If this fails, nothing else is loaded and False is returned.
             If PreLoadDocument(filename) Then
+                ' Shows the recovery file only when this tournament is loaded from one.
+                _MainFrm.lblRecoveryFile.Text = ""
                 If FileExists(Singleton.Helper.getRcvPath) Then
                     If cTopMostMessageBox.Show("Recovery File Detected", "A Recovery File Exists" & vbCrLf & "Would you like to load from the Recovery file?" & vbCrLf & "Press Yes to load from Recovery File" & vbCrLf & "Press No to load from Original File", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = DialogResult.Yes Then
                         newname = Singleton.Helper.getRcvPath()

@@ -148,10 +148,9 @@ Err_Handler:
 
             objFileStream = New FileStream(bkFile, FileMode.Create)
             objBinaryWriter = New BinaryWriter(objFileStream)
-            ' BinaryWriter.Write(String) stores a length prefix and then the string bytes in
-            ' UTF-8, so the file must be read back with BinaryReader.ReadString, not as plain
-            ' text.
-            objBinaryWriter.Write(enc_Byte_Content)
+            ' Written as characters with no length prefix, the form LoadFile reads back; a prefix
+            ' could decode to "<" and be taken for the start of the XML.
+            objBinaryWriter.Write(enc_Byte_Content.ToCharArray())
             objBinaryWriter.Close()
             objFileStream = Nothing
         Catch ex As Exception

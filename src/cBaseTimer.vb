@@ -86,11 +86,19 @@ Public Class cBaseTimer
     Public Sub Tick()
         'Called once a second to increment the timer
         Seconds += 1
-        TotalSeconds = Seconds
+        TotalSeconds += 1
     End Sub
+    ''' <summary>
+    ''' Adds to the total and splits the new total into hours, minutes and seconds again.
+    ''' </summary>
     Public Sub Add(ByVal value As Long)
-        Seconds += value
-        TotalSeconds = Seconds
+        TotalSeconds += value
+        Hours = TotalSeconds \ 3600
+        Minutes = (TotalSeconds Mod 3600) \ 60
+        Seconds = TotalSeconds Mod 60
+        m_t1 = "0"
+        m_t2 = "0"
+        m_t3 = "0"
     End Sub
     ''' <summary>
     ''' This is the only place seconds carry into minutes and minutes into hours, and only at

@@ -267,8 +267,9 @@ Public Class cEntryFee
                     lvi.ForeColor = itemColor
                 End If
                 ' The list is rebuilt only after setPaid has stored the new state, so getPaid
-                ' returns the value just clicked.
-                UpdateEntryFee()
+                ' returns the value just clicked, and only once the check itself is done: Mono
+                ' still sets the clicked item's state after this handler returns.
+                CType(sender, ListView).BeginInvoke(New MethodInvoker(AddressOf UpdateEntryFee))
             End If
         Catch ex As Exception
             ErrorRoutine(Reflection.MethodInfo.GetCurrentMethod.Name, ex)

@@ -212,7 +212,7 @@ Public Class cHelper
                     Controller.Singleton.Timer.StopRound()
                     ' Reads RoundTimer and CurrentRound, so it must stay ahead of Reset and the
                     ' increment below.
-                    CalcAvgRound()
+                    _MainFrm.lblAvgRound.Text = CalcAvgRound()
                     Controller.Singleton.RoundTimer.Reset()
                     _MainFrm.ResetPauseTimer()
                     Controller.Singleton.Tournament.CurrentRound += 1
@@ -227,6 +227,7 @@ Public Class cHelper
                 ' the tournament.
                 ChangeRound()
                 _MainFrm.lblEstFinish.Text = CalcEstFinish()
+                _MainFrm.lblFinishTime.Text = _MainFrm.lblEstFinish.Text
                 UpdateProgressBars(_MainFrm, True)
 
             End If
@@ -533,7 +534,7 @@ exitFunc:
     Public Function CalcAvgRound() As String
         Dim avgTime As String = ""
         If Controller.Singleton.TournamentStarted Then
-            gRoundTimes(Controller.Singleton.Tournament.CurrentRound) = CalculateElapsedTime(Controller.Singleton.RoundTimer.GetElapsed)
+            gRoundTimes(Controller.Singleton.Tournament.CurrentRound - 1) = CalculateElapsedTime(Controller.Singleton.RoundTimer.GetElapsed)
             avgTime = CalcAvgTimeFormatted()
         End If
         CalcAvgRound = avgTime
@@ -572,7 +573,7 @@ exitFunc:
     End Function
 
     ''' <summary>
-    ''' Averages rounds 1 to CurrentRound. The Finally formats the seconds as hh:mm:ss with hours
+    ''' Averages rounds 1 to CurrentRound, kept from slot 0 as CalcAvgTime reads them. The Finally formats the seconds as hh:mm:ss with hours
     ''' wrapped at 24, so 3723 becomes "01:02:03".
     ''' </summary>
     Private Function CalcAvgTimeFormatted() As String
@@ -581,7 +582,7 @@ exitFunc:
         Dim avgTime As String = "1"
         Try
             sum = 0
-            For x = 1 To Controller.Singleton.Tournament.CurrentRound
+            For x = 0 To Controller.Singleton.Tournament.CurrentRound - 1
                 sum += gRoundTimes(x)
             Next
             avgTime = CStr(sum / Controller.Singleton.Tournament.CurrentRound)

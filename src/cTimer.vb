@@ -162,13 +162,10 @@ Public Class cTimer
     End Sub
 
     ''' <summary>
-    ''' This mirrors PauseTournament. The pause's seconds go into the tournament pause total before
-    ''' the round tick restarts.
+    ''' This mirrors PauseTournament. The round's pause time keeps counting across its pauses and
+    ''' goes into the tournament pause total once, at the round's end (cmdResetPauseTimer).
     ''' </summary>
     Public Sub ResumeTournament()
-        ' add the elapsed Pause time to the Pause Timer object
-        Controller.Singleton.PauseTournamentTimer.Add(Controller.Singleton.PauseRoundTimer.ElapsedSeconds)
-
         _MainFrm.RoundTimer.Enabled = True
         _MainFrm.PauseTimer.Enabled = False  ' Stop Pause timer
         _MainFrm.lblPauseElapsed.BackColor = COLORRED
@@ -236,6 +233,8 @@ Public Class cTimer
 
     Public Sub StopTournament()
         _MainFrm.cmdbannerStartTimer.Visible = True
+        _MainFrm.lblEstFinish.Visible = False
+        _MainFrm.lblEstFinishLabel.Visible = False
 
         _MainFrm.cmdPause.Enabled = False
         _MainFrm.cmdTourneyStart.Text = ("&Start")

@@ -39,12 +39,12 @@ Public Class frmExpenses
         Me.CancelButton = btnCancel
         'assign a generic collection
         _TxtExpenseList.Clear()
-        ' This Add order sets the index of each box: 0 rental, 1 food, 2 snack, 3 prize, 4 other.
-        ' AddExpense and txtExpense use the same indexes.
+        ' This Add order sets the index of each box: 0 rental, 1 food, 2 prize, 3 snack, 4 other,
+        ' the tournament's Expense slots. AddExpense and txtExpense use the same indexes.
         _TxtExpenseList.Add(txtRental) 'assign each control to a generic
         _TxtExpenseList.Add(txtFood)
-        _TxtExpenseList.Add(txtSnack)
         _TxtExpenseList.Add(txtPrize)
+        _TxtExpenseList.Add(txtSnack)
         _TxtExpenseList.Add(txtOther)
 
         'place expenses into generic collection

@@ -490,7 +490,10 @@ Partial Public Class frmMain
 
     Private Sub txtSettingByePoints_Validated(sender As Object, e As EventArgs) Handles txtSettingByePoints.Validated
 
-        Preferences.txtSettingByePoints_Validated(sender, e)
+        ' Only a value the user typed is stored; Mono validates every box when the form closes.
+        If txtSettingByePoints.Modified Then
+            Preferences.txtSettingByePoints_Validated(sender, e)
+        End If
 
     End Sub
 

@@ -202,8 +202,9 @@ Partial Public Class frmMain
         ' The timer gets the new start time before the average round and the finish estimate are
         ' recalculated from it.
         Controller.Singleton.Timer.UpdateStartTime(dtStartTime.Value)
-        Controller.Singleton.Helper.CalcAvgRound()
+        lblAvgRound.Text = Controller.Singleton.Helper.CalcAvgRound()
         lblEstFinish.Text = Controller.Singleton.Helper.CalcEstFinish()
+        lblFinishTime.Text = lblEstFinish.Text
     End Sub
 
     Private Sub comboScorePlayer_TabIndexChanged(sender As Object, e As EventArgs) Handles comboScorePlayer.TabIndexChanged
@@ -288,10 +289,13 @@ Partial Public Class frmMain
 
     Private Sub txtExpense_Validated(sender As Object, e As EventArgs) Handles txtExpense.Validated
         ' The payout is refreshed before expenses are applied to it. Validated runs only after
-        ' focus leaves and validation succeeds, so typing alone does not trigger this.
-        Controller.Singleton.PayoutState.RefreshPayout()
+        ' focus leaves and validation succeeds, so typing alone does not trigger this. Mono also
+        ' validates it when the form closes, maybe before any file is loaded.
+        If DataFileLoaded Then
+            Controller.Singleton.PayoutState.RefreshPayout()
 
-        Controller.Singleton.PayoutState.ApplyExpenses()
+            Controller.Singleton.PayoutState.ApplyExpenses()
+        End If
     End Sub
 
     Private Sub txtSettingByePoints_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtSettingByePoints.KeyPress
