@@ -207,6 +207,8 @@ Public Class cJackpot : Inherits LeaderBoard.cBaseListView
 
 			For Each de In d
 
+				' Nobody is paid while the top lone count is 0.
+				If de.Key = 0 Then Exit For
 				' Only the first run, the top score, is paid, because both branches leave the
 				' loop.
 				NumPayouts = de.Value 'number of tied lones

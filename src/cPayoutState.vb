@@ -466,7 +466,7 @@ Public Class cPayoutState : Implements IDisposable
                 nmPayout(i).Enabled = enabled
 
                 If Not enabled Then
-                    _nmPayoutList(i).Text = "0.00"
+                    nmPayout(i).SetValue = 0
                     percentText(i) = "0"
                 End If
             Next
@@ -692,7 +692,7 @@ Public Class cPayoutState : Implements IDisposable
             ResetPayoutColor()
 
             For i As Integer = 0 To PayoutCnt - 1
-                _nmPayoutList(i).Text = "0.00"
+                nmPayout(i).SetValue = 0
                 percentText(i) = "0"
             Next
             UpdateRemainingPayout()

@@ -5,10 +5,10 @@
 Public Class cResults
     Inherits cBaseListView
     ''' <summary>
-    ''' Set only by a click on lvBumpView and cleared by the next ItemCheck. Rows checked while the
-    ''' grid is being filled therefore never reach UpdatePlayerPaid.
+    ''' Cleared only while addToBumpGrid checks a row, so rows checked while the grid is being
+    ''' filled never reach UpdatePlayerPaid, and every other check does.
     ''' </summary>
-    Private ProcessCheck As Boolean = False
+    Private ProcessCheck As Boolean = True
     Private myColor As Color = Color.DarkRed
     Private sort_order As SortOrder = SortOrder.Descending
 
@@ -115,7 +115,10 @@ Public Class cResults
         ' Only the flag "1" counts as paid. Paid rows start checked in black, and everything else
         ' is red.
         If fields(5) = "1" Then
+            ' A tick set by code is not a user's, so ItemCheck must not act on it.
+            ProcessCheck = False
             myitem.Checked = True
+            ProcessCheck = True
             myLvColor = Color.Black
         Else
             myLvColor = COLORRED
@@ -324,7 +327,7 @@ exitsub:
     End Sub
 
     Public Sub lvBumpView_Click(ByVal sender As Object, ByVal e As EventArgs)
-        ' Arms the next ItemCheck so that it counts as a user action.
+        ' A check that follows a click counts as a user action.
         ProcessCheck = True
     End Sub
 
@@ -334,10 +337,9 @@ exitsub:
         Dim myLvColor As Color = Color.DarkRed
 
         Try
+            ' Every check counts as the user's except the ones addToBumpGrid sets; under Mono a
+            ' tick on the check box raises no Click.
             If ProcessCheck Then
-                ' The flag is cleared before anything else, so one click records at most one
-                ' change.
-                ProcessCheck = False
                 lv = CType(sender, ListView)
 
                 ' Ignores invalid indexes and checks that do not change state.

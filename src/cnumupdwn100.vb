@@ -42,9 +42,10 @@ Public Class cnumupdwn100
 
     Public WriteOnly Property SetValue As Decimal
         Set(value As Decimal)
-            ' The next ValueChanged pass exits at once, so text set here is not snapped.
+            ' The next ValueChanged pass exits at once, so a value set here is not snapped. Value
+            ' is set itself, since Mono does not carry Text into Value.
             skipmsg = True
-            mNumUpDwn.Text = CStr(value)
+            mNumUpDwn.Value = value
         End Set
     End Property
 

@@ -552,91 +552,91 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub nmPayout1_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub nmPayout1_KeyDown(sender As Object, e As KeyEventArgs) Handles nmPayout1.KeyDown
 
         Singleton.PayoutState.KeyDown(sender, e)
 
     End Sub
 
-    Private Sub nmPayout2_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub nmPayout2_KeyDown(sender As Object, e As KeyEventArgs) Handles nmPayout2.KeyDown
 
         Singleton.PayoutState.KeyDown(sender, e)
 
     End Sub
 
-    Private Sub nmPayout3_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub nmPayout3_KeyDown(sender As Object, e As KeyEventArgs) Handles nmPayout3.KeyDown
 
         Singleton.PayoutState.KeyDown(sender, e)
     End Sub
 
-    Private Sub nmPayout4_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub nmPayout4_KeyDown(sender As Object, e As KeyEventArgs) Handles nmPayout4.KeyDown
 
         Singleton.PayoutState.KeyDown(sender, e)
     End Sub
 
-    Private Sub nmPayout5_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub nmPayout5_KeyDown(sender As Object, e As KeyEventArgs) Handles nmPayout5.KeyDown
 
         Singleton.PayoutState.KeyDown(sender, e)
     End Sub
 
-    Private Sub nmPayout6_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub nmPayout6_KeyDown(sender As Object, e As KeyEventArgs) Handles nmPayout6.KeyDown
 
         Singleton.PayoutState.KeyDown(sender, e)
     End Sub
 
-    Private Sub nmPayout7_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub nmPayout7_KeyDown(sender As Object, e As KeyEventArgs) Handles nmPayout7.KeyDown
 
         Singleton.PayoutState.KeyDown(sender, e)
     End Sub
 
-    Private Sub nmPayout8_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub nmPayout8_KeyDown(sender As Object, e As KeyEventArgs) Handles nmPayout8.KeyDown
 
         Singleton.PayoutState.KeyDown(sender, e)
     End Sub
 
-    Private Sub nmPayout1_LostFocus(sender As Object, e As EventArgs)
+    Private Sub nmPayout1_LostFocus(sender As Object, e As EventArgs) Handles nmPayout1.LostFocus
 
         Singleton.PayoutState.nmPayout1_LostFocus(sender, e)
 
     End Sub
 
-    Private Sub nmPayout2_LostFocus(sender As Object, e As EventArgs)
+    Private Sub nmPayout2_LostFocus(sender As Object, e As EventArgs) Handles nmPayout2.LostFocus
 
         Singleton.PayoutState.nmPayout2_LostFocus(sender, e)
 
     End Sub
 
-    Private Sub nmPayout3_LostFocus(sender As Object, e As EventArgs)
+    Private Sub nmPayout3_LostFocus(sender As Object, e As EventArgs) Handles nmPayout3.LostFocus
 
         Singleton.PayoutState.nmPayout3_LostFocus(sender, e)
 
     End Sub
 
-    Private Sub nmPayout4_LostFocus(sender As Object, e As EventArgs)
+    Private Sub nmPayout4_LostFocus(sender As Object, e As EventArgs) Handles nmPayout4.LostFocus
 
         Singleton.PayoutState.nmPayout4_LostFocus(sender, e)
 
     End Sub
 
-    Private Sub nmPayout5_LostFocus(sender As Object, e As EventArgs)
+    Private Sub nmPayout5_LostFocus(sender As Object, e As EventArgs) Handles nmPayout5.LostFocus
 
         Singleton.PayoutState.nmPayout5_LostFocus(sender, e)
 
     End Sub
 
-    Private Sub nmPayout6_LostFocus(sender As Object, e As EventArgs)
+    Private Sub nmPayout6_LostFocus(sender As Object, e As EventArgs) Handles nmPayout6.LostFocus
 
         Singleton.PayoutState.nmPayout6_LostFocus(sender, e)
 
     End Sub
 
-    Private Sub nmPayout7_LostFocus(sender As Object, e As EventArgs)
+    Private Sub nmPayout7_LostFocus(sender As Object, e As EventArgs) Handles nmPayout7.LostFocus
 
         Singleton.PayoutState.nmPayout7_LostFocus(sender, e)
 
     End Sub
 
-    Private Sub nmPayout8_LostFocus(sender As Object, e As EventArgs)
+    Private Sub nmPayout8_LostFocus(sender As Object, e As EventArgs) Handles nmPayout8.LostFocus
 
         Singleton.PayoutState.nmPayout8_LostFocus(sender, e)
 
@@ -706,49 +706,49 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub nmPayout1_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub nmPayout1_ValueChanged(sender As Object, e As EventArgs) Handles nmPayout1.ValueChanged
 
         Singleton.PayoutState.nmPayout1_ValueChanged(sender, e)
 
     End Sub
 
-    Private Sub nmPayout2_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub nmPayout2_ValueChanged(sender As Object, e As EventArgs) Handles nmPayout2.ValueChanged
 
         Singleton.PayoutState.nmPayout2_ValueChanged(sender, e)
 
     End Sub
 
-    Private Sub nmPayout3_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub nmPayout3_ValueChanged(sender As Object, e As EventArgs) Handles nmPayout3.ValueChanged
 
         Singleton.PayoutState.nmPayout3_ValueChanged(sender, e)
 
     End Sub
 
-    Private Sub nmPayout4_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub nmPayout4_ValueChanged(sender As Object, e As EventArgs) Handles nmPayout4.ValueChanged
 
         Singleton.PayoutState.nmPayout4_ValueChanged(sender, e)
 
     End Sub
 
-    Private Sub nmPayout5_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub nmPayout5_ValueChanged(sender As Object, e As EventArgs) Handles nmPayout5.ValueChanged
 
         Singleton.PayoutState.nmPayout5_ValueChanged(sender, e)
 
     End Sub
 
-    Private Sub nmPayout6_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub nmPayout6_ValueChanged(sender As Object, e As EventArgs) Handles nmPayout6.ValueChanged
 
         Singleton.PayoutState.nmPayout6_ValueChanged(sender, e)
 
     End Sub
 
-    Private Sub nmPayout7_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub nmPayout7_ValueChanged(sender As Object, e As EventArgs) Handles nmPayout7.ValueChanged
 
         Singleton.PayoutState.nmPayout7_ValueChanged(sender, e)
 
     End Sub
 
-    Private Sub nmPayout8_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub nmPayout8_ValueChanged(sender As Object, e As EventArgs) Handles nmPayout8.ValueChanged
 
         Singleton.PayoutState.nmPayout8_ValueChanged(sender, e)
 
