@@ -151,8 +151,9 @@ Public Class cEnterScores
         Try
             logMsg("cEnterScores: " & Reflection.MethodBase.GetCurrentMethod().Name)
 
-            '== Save the Original width ===
-            PlayerName_OrigWidth = _MainFrm.comboPlayerName.Width()
+            '== Save the Original width: the one that ends before the table combo, since Init may
+            ' already have stretched the combo over it for name entry ===
+            PlayerName_OrigWidth = _MainFrm.comboTableNumber.Left - _MainFrm.comboPlayerName.Left - (_MainFrm.comboScorePlayer.Left - _MainFrm.comboTableNumber.Right)
 
             InitVariables()
             BlankAllControls()
@@ -229,8 +230,12 @@ Public Class cEnterScores
     End Function
 
     Private Sub BlankAllControls()
+        ' Blanking is the program's doing: under Mono a disabled combo keeps the focus, and its
+        ' SelectedIndexChanged must not take the blank for the user's entry.
+        Dim focusCtrl = HasFocusCtrl
 
         Try
+            HasFocusCtrl = Nothing
             logMsg("cEnterScores: " & Reflection.MethodBase.GetCurrentMethod().Name)
 
             '==================================
@@ -284,6 +289,8 @@ Public Class cEnterScores
             End With
         Catch ex As Exception
             ErrorRoutine(Reflection.MethodBase.GetCurrentMethod().Name, ex)
+        Finally
+            HasFocusCtrl = focusCtrl
         End Try
     End Sub
 
@@ -367,6 +374,7 @@ Public Class cEnterScores
                         .tabMain.SelectTab(6) ' Go to Review Tab
 
                         '== Turn off the tournament clock
+                        Controller.Singleton.Timer.StopTournament()
                         ProgressBarModule.UpdateProgressBars(_MainFrm, True)
 
                         '== Kill of the tournament timer ==
@@ -2168,6 +2176,9 @@ Public Class cEnterScores
 
             playerList = GetPlayerData()
 
+            '== Keep the player being edited selected after the rebuild ==
+            SavePlayerId = getPlayerId()
+
             '== Update ComboBox to Players List ==
             _MainFrm.comboPlayerName.DataSource = New BindingSource(playerList, Nothing)
             _MainFrm.comboPlayerName.DisplayMember = "Name"
@@ -2622,17 +2633,18 @@ Public Class cEnterScores
 
                 key = Controller.Singleton.Helper.KeyBuilder(_MainFrm.comboSelectRnd.Text, iCurrentTable, "")
 
-                ' Only the key built from each side number followed by "01" is probed, one key per
-                ' side. A single unscored first entry on either side marks the table as pending.
+                ' Only the key built from each side number, followed by "01" in progressive play,
+                ' is probed, one key per side; team tables are keyed by side alone. A single
+                ' unscored first entry on either side marks the table as pending.
                 For targetKey = 1 To 2
                     cntLoop = cntLoop + 1
-                    iTarget = SmartFormat(targetKey) & "01"
+                    iTarget = SmartFormat(targetKey) & If(IsProgressive, "01", "")
                     jTarget = key & iTarget
 
                     If Controller.Singleton.Helper.Exists(jTarget, Controller.Singleton.RoundTableColl) Then
                         targetIndex = CInt(CStr(Controller.Singleton.RoundTableColl(jTarget)))
                         fullkey = SmartFormat(_MainFrm.comboSelectRnd.Text) & SmartFormat(targetIndex)
-                        If Controller.Singleton.RosterColl.Exists(_MainFrm.comboSelectRnd.Text, CStr(Controller.Singleton.RoundTableColl(jTarget)), "01") Then
+                        If If(IsProgressive, Controller.Singleton.RosterColl.Exists(_MainFrm.comboSelectRnd.Text, CStr(Controller.Singleton.RoundTableColl(jTarget)), "01"), Controller.Singleton.RosterColl.ExistsTeam(_MainFrm.comboSelectRnd.Text, CStr(Controller.Singleton.RoundTableColl(jTarget)))) Then
                             If Not Controller.Singleton.ScoreColl.ExistsKey1(fullkey) Then
                                 gotNext = True
                                 nextTable = iCurrentTable
@@ -3046,8 +3058,12 @@ Public Class cEnterScores
         Dim nCombo As Integer
         Dim bFoundIt As Boolean
         Dim tValue As String = ""
+        ' A selection made here is the program's, not the user's, so the focused combo's
+        ' SelectedIndexChanged must not save it.
+        Dim focusCtrl = HasFocusCtrl
 
         Try
+            HasFocusCtrl = Nothing
             logMsg("cEnterScores: " & Reflection.MethodBase.GetCurrentMethod().Name)
 
             If value IsNot Nothing AndAlso value.Length > 0 Then
@@ -3068,6 +3084,8 @@ Public Class cEnterScores
             End If
         Catch ex As Exception
             ErrorRoutine(Reflection.MethodBase.GetCurrentMethod().Name, ex)
+        Finally
+            HasFocusCtrl = focusCtrl
         End Try
     End Sub
 

@@ -405,6 +405,8 @@ Partial Public Class frmMain
         If (DataFileLoaded = True And TabIndex Is tbLoad) Then
 
         End If
+        ' Leaving the Scores tab lets its next Enter load it again (see tbScore_Enter).
+        If TabIndex Is tbScore Then ScoreTabEntered = False
 
     End Sub
 
@@ -827,9 +829,16 @@ Partial Public Class frmMain
 
     End Sub
 
+    ''' <summary>
+    ''' Under Mono every drop-down of a Scores combo raises tbScore.Enter again while the tab stays
+    ''' selected; only an entry from another tab loads it, so a round chosen for editing stays.
+    ''' </summary>
+    Private ScoreTabEntered As Boolean
+
     Private Sub tbScore_Enter(sender As Object, e As EventArgs) Handles tbScore.Enter
 
-        If DataFileLoaded Then
+        If DataFileLoaded AndAlso Not ScoreTabEntered Then
+            ScoreTabEntered = True
 
             Singleton.EnterScores.tbScore_Enter(sender, e)
 

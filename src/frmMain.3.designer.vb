@@ -249,6 +249,7 @@ Partial Class frmMain
         Me.tbDebug.Controls.Add(Me.DisableButton)
         Me.tbDebug.Controls.Add(Me.lbDebug)
         Me.tbDebug.Controls.Add(Me.xmlBrowser)
+        Me.tbDebug.ContextMenuStrip = Me.ContextMenuStrip1
         Me.tbDebug.Location = New System.Drawing.Point(4, 38)
         Me.tbDebug.Name = "tbDebug"
         Me.tbDebug.Size = New System.Drawing.Size(1191, 521)

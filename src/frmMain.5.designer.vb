@@ -160,6 +160,7 @@ Partial Class frmMain
         Me.tbScore.Controls.Add(Me.lblScoresEmail)
         Me.tbScore.Controls.Add(Me.EuchreDudeScores)
         Me.tbScore.Controls.Add(Me.lblScoreVersion)
+        Me.tbScore.ContextMenuStrip = Me.ContextMenuStrip1
         Me.tbScore.Location = New System.Drawing.Point(4, 38)
         Me.tbScore.Name = "tbScore"
         Me.tbScore.Padding = New System.Windows.Forms.Padding(3)
