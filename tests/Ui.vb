@@ -57,7 +57,8 @@ Public Module Ui
     Private Sub AnswerDialogs(sender As Object, e As EventArgs)
         For Each dialog In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
             Dim message = dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-            Shown.Add(dialog.Text & If(message Is Nothing, "", ": " & CStr(message.GetValue(dialog))))
+            Dim text = If(message Is Nothing, String.Join(" ", dialog.Controls.OfType(Of Label)().Select(Function(l) l.Text)), CStr(message.GetValue(dialog)))
+            Shown.Add(dialog.Text & ": " & text)
             Dim buttons = dialog.Controls.OfType(Of Button)().ToList()
             Dim choice = buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = Answer)
             If choice Is Nothing Then choice = buttons.FirstOrDefault()
@@ -69,9 +70,17 @@ Public Module Ui
     Public Function LoadSample() As LeaderBoard.frmMain
         Dim main = Global.LeaderBoard.My.MyProject.Forms.frmMain
         main.Show()
+        ' A data folder of the test's own, so no recovery file of another test is found.
+        Global.LeaderBoard.My.MySettings.Default.DataDir = NewFolder()
         Controller.DataFileLoaded = False
         Assert.True(main.LoadAndRestore(SamplePath()))
         Return main
+    End Function
+
+    Public Function NewFolder() As String
+        Dim dir = Path.Combine(Path.GetTempPath(), "LeaderBoardTests", Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        Return dir
     End Function
 
     Public Function SamplePath() As String
