@@ -112,13 +112,17 @@ Public Class TableEntryTests
                    main.tabMain.SelectedTab = main.tbScore
                    ScoreTests.EnterTab(main)
                    main.TableEntryModeToolStripMenuItem.PerformClick()
-                   Assert.True(main.TableEntryModeToolStripMenuItem.Checked)
-                   Assert.True(main.comboPlayerName.Right <= main.comboTableNumber.Left)
-                   Assert.Equal("01", main.comboTableNumber.Text)
-                   ScoreTests.EnterScore(main, 1, 5)
-                   ScoreTests.EnterScore(main, 2, 3)
-                   Assert.Equal("02", main.comboTableNumber.Text)
-                   Assert.Equal({3, 4}, main.comboPlayerName.Items.Cast(Of PlayerItem)().Select(Function(p) CInt(p.ID)).ToArray())
+                   Try
+                       Assert.True(main.TableEntryModeToolStripMenuItem.Checked)
+                       Assert.True(main.comboPlayerName.Right <= main.comboTableNumber.Left)
+                       Assert.Equal("01", main.comboTableNumber.Text)
+                       ScoreTests.EnterScore(main, 1, 5)
+                       ScoreTests.EnterScore(main, 2, 3)
+                       Assert.Equal("02", main.comboTableNumber.Text)
+                       Assert.Equal({3, 4}, main.comboPlayerName.Items.Cast(Of PlayerItem)().Select(Function(p) CInt(p.ID)).ToArray())
+                   Finally
+                       main.NameEntryModeToolStripMenuItem.PerformClick()
+                   End Try
                End Sub)
     End Sub
 End Class

@@ -13,6 +13,8 @@ Public Module Ui
     Public ReadOnly Shown As New List(Of String)
     ''' <summary>The button text a dialog is answered with, when it has that button.</summary>
     Public Answer As String = "OK"
+    ''' <summary>What a test does in a dialog before it is answered.</summary>
+    Public OnDialog As Action(Of Form)
 
     Private ReadOnly Work As New BlockingCollection(Of Action)
     Private UiThread As Thread
@@ -33,6 +35,7 @@ Public Module Ui
                          Try
                              Shown.Clear()
                              Answer = "OK"
+                             OnDialog = Nothing
                              body()
                          Catch ex As Exception
                              failure = ExceptionDispatchInfo.Capture(ex)
@@ -57,14 +60,19 @@ Public Module Ui
     Private Sub AnswerDialogs(sender As Object, e As EventArgs)
         For Each dialog In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
             Dim message = dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-            Dim text = If(message Is Nothing, String.Join(" ", dialog.Controls.OfType(Of Label)().Select(Function(l) l.Text)), CStr(message.GetValue(dialog)))
+            Dim text = If(message Is Nothing, String.Join(" ", Flatten(dialog).OfType(Of Label)().Select(Function(l) l.Text)), CStr(message.GetValue(dialog)))
             Shown.Add(dialog.Text & ": " & text)
-            Dim buttons = dialog.Controls.OfType(Of Button)().ToList()
+            If OnDialog IsNot Nothing Then OnDialog(dialog)
+            Dim buttons = Flatten(dialog).OfType(Of Button)().ToList()
             Dim choice = buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = Answer)
             If choice Is Nothing Then choice = buttons.FirstOrDefault()
             If choice IsNot Nothing Then choice.PerformClick() Else dialog.Close()
         Next
     End Sub
+
+    Private Function Flatten(parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(Flatten(c)))
+    End Function
 
     ''' <summary>The program's main form, shown, with the sample tournament loaded as the command line loads it.</summary>
     Public Function LoadSample() As LeaderBoard.frmMain

@@ -1,0 +1,111 @@
+Public Class LoadSaveTests
+    Private Shared ReadOnly Flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+
+    <Fact>
+    Public Sub ADroppedFileLoadsAndTheControlsComeBack()
+        Ui.Run(Sub()
+                   Dim main = Ui.LoadSample()
+                   Controller.ControlsSave(main, main.Controls)
+                   Controller.DataFileLoaded = False
+                   Assert.True(main.AllowDrop)
+                   Dim drop As New DragEventArgs(New DataObject(DataFormats.FileDrop, {Ui.SamplePath()}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
+                   GetType(frmMain).GetMethod("frmMain_DragDrop", Flags).Invoke(main, {main, drop})
+                   Assert.True(Controller.DataFileLoaded)
+                   Assert.True(main.cmdSave.Enabled)
+                   Assert.Equal("", main.lblRecoveryFile.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ASavedTournamentReopensTheSame()
+        Ui.Run(Sub()
+                   Dim main = Ui.LoadSample()
+                   With Controller.Singleton
+                       .PlayerList.setPaid("02", 1)
+                       .Tournament.Expense(3) = 7
+                       .Tournament.JackpotTitle = "Pot"
+                       .ScoreColl.setScore("01", "03", "05")
+                       ' A title that brings the saved text into 15,872-15,999 bytes, the band
+                       ' where a length prefix would read as "<".
+                       Dim file = Path.Combine(Ui.NewFolder(), "Saved.EPC")
+                       .xWrite.CreateSaveDoc(file, False)
+                       .Tournament.TourneyTitle &= New String("x"c, 15900 - CInt(New FileInfo(file).Length))
+                       .xWrite.CreateSaveDoc(file, False)
+                       Assert.InRange(New FileInfo(file).Length, 15872, 15999)
+
+                       Controller.DataFileLoaded = False
+                       Assert.True(main.LoadAndRestore(file))
+                   End With
+                   With Controller.Singleton
+                       Assert.Equal(1, CInt(.PlayerList.getPaid(2)))
+                       Assert.Equal(0, CInt(.PlayerList.getPaid(1)))
+                       Assert.Equal(7, CInt(.Tournament.Expense(3)))
+                       Assert.Equal("Pot", .Tournament.JackpotTitle)
+                       Assert.Equal("05", .ScoreColl.getScore2("01", "03"))
+                       Assert.Equal(40, CInt(.Tournament.XMLPayouts(0)))
+                   End With
+                   Assert.DoesNotContain(Ui.Shown, Function(t) t.StartsWith("Load") OrElse t.StartsWith("Error"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PaidTicksAreKept()
+        Ui.Run(Sub()
+                   Dim main = Ui.LoadSample()
+                   Dim players = Controller.Singleton.PlayerList
+                   main.lvEntryFee.Items(0).Checked = True
+                   Application.DoEvents()
+                   Dim ticked = CInt(main.lvEntryFee.Items(0).SubItems(2).Text)
+                   Assert.Equal(1, CInt(players.getPaid(ticked)))
+                   Assert.True(main.lvEntryFee.Items.Cast(Of ListViewItem)().Single(Function(i) CInt(i.SubItems(2).Text) = ticked).Checked)
+                   main.cmdSetAll.PerformClick()
+                   Assert.All(Enumerable.Range(1, 8), Sub(id) Assert.Equal(1, CInt(players.getPaid(id))))
+                   Ui.Answer = "Yes"
+                   main.cmdClearAll.PerformClick()
+                   Assert.All(Enumerable.Range(1, 8), Sub(id) Assert.Equal(0, CInt(players.getPaid(id))))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheExpensesWorksheetKeepsEachSlot()
+        Ui.Run(Sub()
+                   Dim main = Ui.LoadSample()
+                   Controller.Singleton.Tournament.Expense(2) = 5
+                   Controller.Singleton.Tournament.Expense(3) = 7
+                   Dim shownPrize As String = Nothing
+                   Ui.OnDialog = Sub(f)
+                                     Dim sheet = CType(f, frmExpenses)
+                                     shownPrize = sheet.txtPrize.Text
+                                     sheet.txtSnack.Text = "9"
+                                 End Sub
+                   Controller.Singleton.EntryFee.btnExpenses_Click(main.btnExpenses, EventArgs.Empty)
+                   Assert.Equal("$5.00", shownPrize)
+                   Assert.Equal(5, CInt(Controller.Singleton.Tournament.Expense(2)))
+                   Assert.Equal(9, CInt(Controller.Singleton.Tournament.Expense(3)))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ClosingBeforeALoadLeavesTheByePoints()
+        Ui.Run(Sub()
+                   Dim settings = Global.LeaderBoard.My.MySettings.Default
+                   settings.ByePoints = "05"
+                   Dim loaded = Controller.DataFileLoaded
+                   Dim singleton = Controller.Singleton
+                   Dim fresh As New frmMain()
+                   Try
+                       Controller.DataFileLoaded = False
+                       Controller.Singleton = Nothing
+                       fresh.Show()
+                       ' Mono validates every box when the form closes.
+                       fresh.ValidateChildren()
+                   Finally
+                       Controller.Singleton = singleton
+                       Controller.DataFileLoaded = loaded
+                       fresh.Dispose()
+                   End Try
+                   Assert.Equal("05", settings.ByePoints)
+                   Assert.DoesNotContain(Ui.Shown, Function(t) t.StartsWith("Error"))
+               End Sub)
+    End Sub
+End Class
