@@ -88,21 +88,20 @@ Public Class LoadSaveTests
     <Fact>
     Public Sub ClosingBeforeALoadLeavesTheByePoints()
         Ui.Run(Sub()
+                   Dim main = Ui.LoadSample()
                    Dim settings = Global.LeaderBoard.My.MySettings.Default
                    settings.ByePoints = "05"
-                   Dim loaded = Controller.DataFileLoaded
                    Dim singleton = Controller.Singleton
-                   Dim fresh As New frmMain()
                    Try
+                       ' The state before any load: no tournament, the settings tab never entered.
                        Controller.DataFileLoaded = False
                        Controller.Singleton = Nothing
-                       fresh.Show()
+                       main.txtSettingByePoints.Text = ""
                        ' Mono validates every box when the form closes.
-                       fresh.ValidateChildren()
+                       main.ValidateChildren()
                    Finally
                        Controller.Singleton = singleton
-                       Controller.DataFileLoaded = loaded
-                       fresh.Dispose()
+                       Controller.DataFileLoaded = True
                    End Try
                    Assert.Equal("05", settings.ByePoints)
                    Assert.DoesNotContain(Ui.Shown, Function(t) t.StartsWith("Error"))

@@ -42,11 +42,11 @@ Namespace My
 
         ''' <summary>
         ''' Mono writes every setting that was not assigned in this run as an empty value, so each
-        ''' value is assigned to itself before it is saved.
+        ''' one is assigned its own value before it is saved.
         ''' </summary>
         Public Overrides Sub Save()
-            For Each value As Global.System.Configuration.SettingsPropertyValue In Me.PropertyValues
-                value.PropertyValue = value.PropertyValue
+            For Each prop As Global.System.Configuration.SettingsProperty In Me.Properties
+                Me(prop.Name) = Me(prop.Name)
             Next
             MyBase.Save()
         End Sub
