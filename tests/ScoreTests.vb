@@ -1,11 +1,14 @@
 Public Class ScoreTests
     ''' <summary>Picks the player by name and the score as the user does, each combo in focus.</summary>
     Friend Shared Sub EnterScore(main As frmMain, id As Integer, score As Integer)
-        Dim scores = Controller.Singleton.EnterScores
-        scores.HasFocusCtrl = main.comboPlayerName
-        main.comboPlayerName.SelectedIndex = main.comboPlayerName.Items.Cast(Of PlayerItem)().ToList().FindIndex(Function(p) CInt(p.ID) = id)
-        scores.HasFocusCtrl = main.comboScorePlayer
+        SelectPlayer(main, id)
+        Controller.Singleton.EnterScores.HasFocusCtrl = main.comboScorePlayer
         main.comboScorePlayer.SelectedItem = score.ToString("00")
+    End Sub
+
+    Friend Shared Sub SelectPlayer(main As frmMain, id As Integer)
+        Controller.Singleton.EnterScores.HasFocusCtrl = main.comboPlayerName
+        main.comboPlayerName.SelectedIndex = main.comboPlayerName.Items.Cast(Of PlayerItem)().ToList().FindIndex(Function(p) CInt(p.ID) = id)
     End Sub
 
     Friend Shared Function OpenScores() As frmMain
@@ -13,16 +16,9 @@ Public Class ScoreTests
         Ui.Answer = "No"
         main.chkAutoAddPartner.Checked = False
         main.checkAll.Checked = True
-        main.tabMain.SelectedTab = main.tbLoad
-        main.tabMain.SelectedTab = main.tbScore
-        EnterTab(main)
+        Ui.EnterTab(main, main.tbScore)
         Return main
     End Function
-
-    ''' <summary>The Scores tab's Enter, as a focus change raises it.</summary>
-    Friend Shared Sub EnterTab(main As frmMain)
-        GetType(frmMain).GetMethod("tbScore_Enter", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {main.tbScore, EventArgs.Empty})
-    End Sub
 
     Private Shared Function Score(round As Integer, id As Integer) As String
         Return Controller.Singleton.ScoreColl.getScore2(round.ToString("00"), id.ToString("00"))
@@ -63,7 +59,7 @@ Public Class ScoreTests
                    Controller.Singleton.EnterScores.HasFocusCtrl = main.comboSelectRnd
                    main.comboSelectRnd.SelectedItem = "01"
                    ' Mono raises Enter again on every drop-down of a Scores combo.
-                   EnterTab(main)
+                   GetType(frmMain).GetMethod("tbScore_Enter", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {main.tbScore, EventArgs.Empty})
                    Assert.Equal("01", main.comboSelectRnd.Text)
                    EnterScore(main, 2, 9)
                    Assert.Equal("09", Score(1, 2))
@@ -108,9 +104,7 @@ Public Class TableEntryTests
                    Dim main = ScoreTests.OpenScores()
                    Controller.DataFileLoaded = False
                    Assert.True(main.LoadAndRestore(WriteTeamFile()))
-                   main.tabMain.SelectedTab = main.tbLoad
-                   main.tabMain.SelectedTab = main.tbScore
-                   ScoreTests.EnterTab(main)
+                   Ui.EnterTab(main, main.tbScore)
                    main.TableEntryModeToolStripMenuItem.PerformClick()
                    Try
                        Assert.True(main.TableEntryModeToolStripMenuItem.Checked)

@@ -85,6 +85,13 @@ Public Module Ui
         Return main
     End Function
 
+    ''' <summary>Selects a tab of the main form and raises its Enter, as a click on it does.</summary>
+    Public Sub EnterTab(main As LeaderBoard.frmMain, page As TabPage)
+        main.tabMain.SelectedTab = main.tbLoad
+        main.tabMain.SelectedTab = page
+        GetType(LeaderBoard.frmMain).GetMethod(page.Name & "_Enter", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {page, EventArgs.Empty})
+    End Sub
+
     Public Function NewFolder() As String
         Dim dir = Path.Combine(Path.GetTempPath(), "LeaderBoardTests", Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(dir)
