@@ -1,6 +1,4 @@
 Public Class LoadSaveTests
-    Private Shared ReadOnly Flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
-
     <Fact>
     Public Sub ADroppedFileLoadsAndTheControlsComeBack()
         Ui.Run(Sub()
@@ -9,7 +7,7 @@ Public Class LoadSaveTests
                    Controller.DataFileLoaded = False
                    Assert.True(main.AllowDrop)
                    Dim drop As New DragEventArgs(New DataObject(DataFormats.FileDrop, {Ui.SamplePath()}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
-                   GetType(frmMain).GetMethod("frmMain_DragDrop", Flags).Invoke(main, {main, drop})
+                   Ui.Raise(main, "frmMain_DragDrop", main, drop)
                    Assert.True(Controller.DataFileLoaded)
                    Assert.True(main.cmdSave.Enabled)
                    Assert.Equal("", main.lblRecoveryFile.Text)

@@ -59,7 +59,7 @@ Public Class ScoreTests
                    Controller.Singleton.EnterScores.HasFocusCtrl = main.comboSelectRnd
                    main.comboSelectRnd.SelectedItem = "01"
                    ' Mono raises Enter again on every drop-down of a Scores combo.
-                   GetType(frmMain).GetMethod("tbScore_Enter", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {main.tbScore, EventArgs.Empty})
+                   Ui.Raise(main, "tbScore_Enter", main.tbScore)
                    Assert.Equal("01", main.comboSelectRnd.Text)
                    EnterScore(main, 2, 9)
                    Assert.Equal("09", Score(1, 2))

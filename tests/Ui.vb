@@ -89,7 +89,12 @@ Public Module Ui
     Public Sub EnterTab(main As LeaderBoard.frmMain, page As TabPage)
         main.tabMain.SelectedTab = main.tbLoad
         main.tabMain.SelectedTab = page
-        GetType(LeaderBoard.frmMain).GetMethod(page.Name & "_Enter", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {page, EventArgs.Empty})
+        Raise(main, page.Name & "_Enter", page)
+    End Sub
+
+    ''' <summary>Runs one of the main form's event handlers, as the event does.</summary>
+    Public Sub Raise(main As LeaderBoard.frmMain, handler As String, sender As Object, Optional e As EventArgs = Nothing)
+        GetType(LeaderBoard.frmMain).GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {sender, If(e, EventArgs.Empty)})
     End Sub
 
     Public Function NewFolder() As String
