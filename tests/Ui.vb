@@ -7,7 +7,7 @@ Imports System.Threading
 ''' <summary>
 ''' Runs each test body on one UI thread, as the program runs its forms (the default form
 ''' instances belong to that thread), and answers the modal dialogs the program shows so that
-''' none blocks the run. Each dialog's title is kept in Shown.
+''' none blocks the run. Each dialog's title and text are kept in Shown.
 ''' </summary>
 Public Module Ui
     Public ReadOnly Shown As New List(Of String)
