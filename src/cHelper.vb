@@ -573,8 +573,8 @@ exitFunc:
     End Function
 
     ''' <summary>
-    ''' Averages rounds 1 to CurrentRound, kept from slot 0 as CalcAvgTime reads them. The Finally formats the seconds as hh:mm:ss with hours
-    ''' wrapped at 24, so 3723 becomes "01:02:03".
+    ''' Averages rounds 1 to CurrentRound, kept from slot 0 as CalcAvgTime reads them. The Finally
+    ''' formats the seconds as hh:mm:ss with hours wrapped at 24, so 3723 becomes "01:02:03".
     ''' </summary>
     Private Function CalcAvgTimeFormatted() As String
         Dim x As Integer
