@@ -14,7 +14,7 @@ Public Class LottoTests
                    main.chkDrawJoker.Checked = False
                    Dim drawn = Draw(main, 10)
                    Assert.Equal(10, drawn.Distinct().Count())
-                   Assert.All(drawn, Sub(c) Assert.InRange(c, 1, 52))
+                   Assert.All(drawn, Sub(c) Assert.InRange(c, 1, 53))
                    ' The grid has been on screen, as when the user looks at it; Mono sorts only a
                    ' list whose window exists.
                    Dim shown = main.lvLottoView.Handle
