@@ -523,14 +523,19 @@ Public Module Common
     End Function
 
     ''' <summary>
-    ''' The alternate colours are reset to fixed defaults rather than read from settings. The other
-    ''' six are read from settings before the form's swatches are painted with them.
+    ''' The alternate colours keep the chosen theme's; the fixed defaults serve until a theme is
+    ''' chosen, and the Custom theme follows the custom colours. The other six are read from
+    ''' settings before the form's swatches are painted with them.
     ''' </summary>
     Sub GetColorsFromSettings(ByVal _Mainfrm As frmMain)
-        AlternateColor1 = Color.LightBlue
-        AlternateColor2 = Color.AntiqueWhite
+        If AlternateColor1.IsEmpty Then AlternateColor1 = Color.LightBlue
+        If AlternateColor2.IsEmpty Then AlternateColor2 = Color.AntiqueWhite
         CustomColor1 = My.Settings.CustomColor1
         CustomColor2 = My.Settings.CustomColor2
+        If My.Settings.ColorTheme = "Custom" Then
+            AlternateColor1 = CustomColor1
+            AlternateColor2 = CustomColor2
+        End If
         GradientColor1 = My.Settings.GradientColor1
         GradientColor2 = My.Settings.GradientColor2
         ProgressBarColor1 = My.Settings.ProgressBarColor1

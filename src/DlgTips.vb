@@ -100,8 +100,8 @@ Public Class DlgTips
 
     Private Sub btnCloseTip_Click(sender As Object, e As EventArgs) Handles btnCloseTip.Click
         Try
-            Hide()
-            Dispose()
+            ' Close, unlike Hide and Dispose, raises FormClosing, which stores the tip index.
+            Close()
         Catch ex As Exception
             ErrorRoutine(MethodBase.GetCurrentMethod().Name, ex)
         End Try

@@ -373,6 +373,8 @@ Public Class cEnterScores
                         .checkAll.Checked = True
                         .tabMain.SelectTab(6) ' Go to Review Tab
 
+                        '== Record the last round, as a round advance does
+                        .lblAvgRound.Text = Controller.Singleton.Helper.CalcAvgRound()
                         '== Turn off the tournament clock
                         Controller.Singleton.Timer.StopTournament()
                         ProgressBarModule.UpdateProgressBars(_MainFrm, True)
@@ -2828,10 +2830,14 @@ Public Class cEnterScores
         ' into the catch.
         Dim arNumbers(9) As String
         Dim iNumbers As Integer = 0
+        ' The list is rebuilt by the program, so the table box's SelectedIndexChanged must not
+        ' take it for the user's choice and rebuild it again.
+        Dim focusCtrl = HasFocusCtrl
 
         logMsg("cEnterScores: " & Reflection.MethodBase.GetCurrentMethod().Name)
 
         Try
+            HasFocusCtrl = Nothing
             For iCurrent = 1 To Controller.Singleton.Tournament.TotalTables
                 scoreFound = False
 
@@ -2912,6 +2918,8 @@ Public Class cEnterScores
 
         Catch ex As Exception
             ErrorRoutine(Reflection.MethodBase.GetCurrentMethod().Name, ex)
+        Finally
+            HasFocusCtrl = focusCtrl
         End Try
     End Sub
 

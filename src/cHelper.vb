@@ -1092,6 +1092,8 @@ exitFunc:
                 .Title = "Save Tournament"
                 .CheckPathExists = True
                 .OverwritePrompt = True
+                ' Save proposes the loaded file in the folder it was loaded from.
+                If filename <> "" Then .InitialDirectory = _MainFrm.lblInputPath.Text
                 If .FileName = "" Then .FileName = filename
                 If .ShowDialog() = DialogResult.OK Then
                     newFileName = .FileName

@@ -99,8 +99,8 @@ Public Class cRosterView
         Dim result As String = "00"
 
         Try
-            If _MainFrm.cmbPlayerName.Items.Count > 0 Then
-                If _MainFrm.cmbPlayerName.SelectedIndex >= 0 Then
+            If _MainFrm.comboRosterPlayer.Items.Count > 0 Then
+                If _MainFrm.comboRosterPlayer.SelectedIndex >= 0 Then
                     result = SmartFormat(DirectCast(_MainFrm.comboRosterPlayer.SelectedItem, PlayerItem).ID)
                 End If
             Else

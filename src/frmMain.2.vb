@@ -125,6 +125,8 @@ Partial Public Class frmMain
 
     Private Sub frmMain_DragDrop(ByVal sender As Object, ByVal e As DragEventArgs) Handles Me.DragDrop
 
+        ' A drop on a fresh window comes before the first load has made the singleton.
+        If Singleton Is Nothing Then CreateSingleton()
         Singleton.Helper.frmMain_DragDrop(sender, e)
 
     End Sub
@@ -180,8 +182,9 @@ Partial Public Class frmMain
 
             If FileExists(filename) Then
 
-                ' This form creates the singleton only here, after the file is known to exist. The
-                ' tab handlers below therefore check DataFileLoaded before touching Singleton.
+                ' This form creates the singleton here, after the file is known to exist, and on a
+                ' drop before the first load. The tab handlers below therefore check DataFileLoaded
+                ' before touching Singleton.
                 CreateSingleton()
                 ' When the XML read returns False, the singleton has still been created and
                 ' initialised, but Singleton.ResetAndLoad is skipped.
@@ -721,9 +724,13 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub lblLorroren_Leader_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lblLorroren_Leader.LinkClicked, lblEuchrepad_Leader.LinkClicked
-        ' Opens whatever the link's LinkData holds with its default handler. There is no error
-        ' handling here, unlike the mail links.
-        Process.Start(e.Link.LinkData.ToString)
+        Try
+            ' Opens whatever the link's LinkData holds with its default handler. A failure to
+            ' start one is passed to ErrorRoutine, as with the mail links.
+            Process.Start(e.Link.LinkData.ToString)
+        Catch ex As Exception
+            ErrorRoutine(System.Reflection.MethodBase.GetCurrentMethod().Name, ex)
+        End Try
     End Sub
 
     Private Sub lblTimerEmail_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lblTimerEmail.LinkClicked
