@@ -98,6 +98,9 @@ Public Class JobTests
                    Assert.Equal(main.pictureBoxOcean1.BackColor, Common.AlternateColor1)
                    Controller.Singleton.EntryFee.UpdateEntryFee()
                    Assert.Equal(main.pictureBoxOcean1.BackColor, main.lvEntryFee.Items(0).BackColor)
+                   ' A visit to the System Settings grid keeps the theme.
+                   Ui.Raise(main, "PropertyGrid_Leave", main.PropertyGrid)
+                   Assert.Equal(main.pictureBoxOcean2.BackColor, Common.AlternateColor2)
                End Sub)
     End Sub
 
@@ -107,6 +110,17 @@ Public Class JobTests
                    Dim main = Ui.LoadSample()
                    Ui.Raise(main, "btnHelpPercent_Click", main.btnHelpPercent)
                    Assert.Contains(Ui.Shown, Function(t) t.StartsWith("Help: Setup Percentages"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheRosterWithNoPlayerChosenShowsNoError()
+        Ui.Run(Sub()
+                   Dim main = Ui.LoadSample()
+                   Ui.EnterTab(main, main.tbRoster)
+                   main.comboRosterPlayer.SelectedIndex = -1
+                   Ui.EnterTab(main, main.tbRoster)
+                   Assert.DoesNotContain(Ui.Shown, Function(t) t.StartsWith("Error"))
                End Sub)
     End Sub
 End Class

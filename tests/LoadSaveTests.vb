@@ -105,4 +105,40 @@ Public Class LoadSaveTests
                    Assert.DoesNotContain(Ui.Shown, Function(t) t.StartsWith("Error"))
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub ADropOnAFreshWindowLoads()
+        Ui.Run(Sub()
+                   Dim main = Ui.LoadSample()
+                   ' As before the first load: no singleton yet.
+                   Controller.Singleton = Nothing
+                   Controller.DataFileLoaded = False
+                   Dim drop As New DragEventArgs(New DataObject(DataFormats.FileDrop, {Ui.SamplePath()}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
+                   Ui.Raise(main, "frmMain_DragDrop", main, drop)
+                   Assert.True(Controller.DataFileLoaded)
+                   Assert.DoesNotContain(Ui.Shown, Function(t) t.StartsWith("Error"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveWritesTheLoadedFileInItsFolder()
+        Ui.Run(Sub()
+                   Dim main = Ui.LoadSample()
+                   Dim file = Path.Combine(Ui.NewFolder(), "Night.EPC")
+                   IO.File.Copy(Ui.SamplePath(), file)
+                   Controller.DataFileLoaded = False
+                   Assert.True(main.LoadAndRestore(file))
+                   Controller.Singleton.ScoreColl.setScore("01", "03", "05")
+                   ' Save in the file dialog, then OK to the saved message. The file is moved off
+                   ' first: an overwrite prompt would open inside the answer, where none is given.
+                   Ui.OnDialog = Sub(f)
+                                     If f.Text = "Save Tournament" Then IO.File.Delete(file)
+                                     Ui.Answer = If(f.Text = "Save Tournament", "Save", "OK")
+                                 End Sub
+                   main.cmdSave.PerformClick()
+                   Controller.DataFileLoaded = False
+                   Assert.True(main.LoadAndRestore(file))
+                   Assert.Equal("05", Controller.Singleton.ScoreColl.getScore2("01", "03"))
+               End Sub)
+    End Sub
 End Class

@@ -15,4 +15,14 @@ Public Class LoadTests
                    Assert.DoesNotContain(Ui.Shown, Function(t) t.StartsWith("Error"))
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub TheWebLinkReportsAnAddressThatCannotOpen()
+        Ui.Run(Sub()
+                   Dim main = Ui.LoadSample()
+                   Dim link = main.lblLorroren_Leader.Links(0)
+                   Ui.Raise(main, "lblLorroren_Leader_LinkClicked", main.lblLorroren_Leader, New LinkLabelLinkClickedEventArgs(link))
+                   Assert.Contains(Ui.Shown, Function(t) t.StartsWith("Error in: lblLorroren_Leader_LinkClicked"))
+               End Sub)
+    End Sub
 End Class

@@ -26,21 +26,30 @@ Public Class LottoTests
                End Sub)
     End Sub
 
+    Private Shared Function Score(ids As Integer()) As Long
+        Dim hand As New PokerHand()
+        For i = 0 To 4
+            hand.SetCard(i, ids(i))
+        Next
+        Return hand.GetScore()
+    End Function
+
     <Fact>
     Public Sub HandsRankAsPokerDoes()
-        Dim score = Function(ids As Integer())
-                        Dim hand As New PokerHand()
-                        For i = 0 To 4
-                            hand.SetCard(i, ids(i))
-                        Next
-                        Return hand.GetScore()
-                    End Function
-        Dim straightFlush = score({14, 15, 16, 17, 18})
-        Dim flush = score({14, 16, 18, 20, 22})
-        Dim straight = score({1, 15, 29, 43, 5})
-        Dim pairOfAces = score({1, 14, 3, 5, 7})
-        Dim pairOfTwos = score({2, 15, 3, 5, 7})
+        Dim straightFlush = Score({14, 15, 16, 17, 18})
+        Dim flush = Score({14, 16, 18, 20, 22})
+        Dim straight = Score({1, 15, 29, 43, 5})
+        Dim pairOfAces = Score({1, 14, 3, 5, 7})
+        Dim pairOfTwos = Score({2, 15, 3, 5, 7})
         Assert.True(straightFlush > flush AndAlso flush > straight AndAlso straight > pairOfAces AndAlso pairOfAces > pairOfTwos)
+    End Sub
+
+    <Fact>
+    Public Sub AcesUpTwoPairBeatsKingsUp()
+        Dim kingsUp = Score({13, 26, 12, 25, 7})
+        ' Aces with twos and a 7; aces with queens, the 5 between them.
+        Assert.True(Score({1, 14, 2, 15, 7}) > kingsUp)
+        Assert.True(Score({1, 14, 5, 12, 38}) > kingsUp)
     End Sub
 
     <Fact>

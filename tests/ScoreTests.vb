@@ -119,4 +119,23 @@ Public Class TableEntryTests
                    End Try
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub PickingATableShowsItsPlayersAndSavesTheirScore()
+        Ui.Run(Sub()
+                   Dim main = ScoreTests.OpenScores()
+                   main.TableEntryModeToolStripMenuItem.PerformClick()
+                   Try
+                       Controller.Singleton.EnterScores.HasFocusCtrl = main.comboTableNumber
+                       main.comboTableNumber.SelectedItem = "02"
+                       Assert.Equal(5, CInt(CType(main.comboPlayerName.SelectedItem, PlayerItem).ID))
+                       ScoreTests.EnterScore(main, 5, 7)
+                       Assert.Equal("07", Controller.Singleton.ScoreColl.getScore2("01", "05"))
+                   Finally
+                       ' The table box keeps its choice across loads; the next test starts at 01.
+                       main.comboTableNumber.SelectedIndex = 0
+                       main.NameEntryModeToolStripMenuItem.PerformClick()
+                   End Try
+               End Sub)
+    End Sub
 End Class

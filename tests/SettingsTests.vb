@@ -52,4 +52,16 @@ Public Class SettingsTests
                    Assert.Equal(0, main.lbDebug.Items.Count)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub TheTipsCloseButtonStoresTheNextTip()
+        Ui.Run(Sub()
+                   Dim settings = Global.LeaderBoard.My.MySettings.Default
+                   settings.TipIndex = 0
+                   Dim tips As New DlgTips(Ui.LoadSample())
+                   tips.ShowTips()
+                   tips.btnCloseTip.PerformClick()
+                   Assert.Equal(1, CInt(settings.TipIndex))
+               End Sub)
+    End Sub
 End Class
