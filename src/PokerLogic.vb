@@ -169,7 +169,8 @@ Public Class PokerLogic
 
         ' Three layouts: pairs at 0-1/2-3 (kicker 4), 0-1/3-4 (kicker 2), or 1-2/3-4 (kicker 0).
         ' The higher pair takes weight 2197, the other pair 169, and the kicker weight 1. Aces sort
-        ' first but count high, so a pair of aces at 0-1 is the higher pair.
+        ' first but count high, so a pair of aces in front (at 1-2 behind an empty slot) is the
+        ' higher pair.
         If h.GetCardRank(1) > 0 And h.GetCardRank(3) > 0 And h.GetCardRank(0) = h.GetCardRank(1) And
         h.GetCardRank(2) = h.GetCardRank(3) Then
             bonus = CalculateBonus(h.GetCardRank(0), If(h.GetCardRank(0) = 1, 2197, 169))
@@ -184,8 +185,8 @@ Public Class PokerLogic
             flag = True
         ElseIf h.GetCardRank(2) > 0 And h.GetCardRank(4) > 0 And h.GetCardRank(1) = h.GetCardRank(2) And
         h.GetCardRank(3) = h.GetCardRank(4) Then
-            bonus = CalculateBonus(h.GetCardRank(1), 169)
-            bonus += CalculateBonus(h.GetCardRank(4), 2197)
+            bonus = CalculateBonus(h.GetCardRank(1), If(h.GetCardRank(1) = 1, 2197, 169))
+            bonus += CalculateBonus(h.GetCardRank(4), If(h.GetCardRank(1) = 1, 169, 2197))
             bonus += CalculateNonCriticalCards1(h.GetCardRank(0))
             flag = True
         End If

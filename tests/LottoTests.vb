@@ -47,9 +47,10 @@ Public Class LottoTests
     <Fact>
     Public Sub AcesUpTwoPairBeatsKingsUp()
         Dim kingsUp = Score({13, 26, 12, 25, 7})
-        ' Aces with twos and a 7; aces with queens, the 5 between them.
+        ' Aces with twos and a 7; aces with queens, the 5 between them; aces with twos alone.
         Assert.True(Score({1, 14, 2, 15, 7}) > kingsUp)
         Assert.True(Score({1, 14, 5, 12, 38}) > kingsUp)
+        Assert.True(Score({1, 14, 2, 15, 0}) > kingsUp)
     End Sub
 
     <Fact>
