@@ -612,8 +612,9 @@ Module Controller
                     If ctrl.Name <> "EnableButton" And ctrl.Name <> "cmdLoad" And ctrl.Name <> "btnDataLocation" Then
                         ctrl.Enabled = False
                     End If
-                    ' Entries are only appended here, never cleared. A second save before a
-                    ' restore adds more entries, and restore applies the first match for each key.
+                    ' Entries are appended here and removed by the restore that applies them. A
+                    ' second save before a restore adds more entries, and restore applies the
+                    ' first match for each key.
                     ControlStateList.Add(cs)
                 End If
                 ControlsSave(ctrl.Parent, ctrl.Controls)
@@ -637,6 +638,7 @@ Module Controller
                     For Each cs As ControlState In ControlStateList
                         If cs.CtrlName.CompareTo(ctrlKey) = 0 Then
                             ctrl.Enabled = cs.state
+                            ControlStateList.Remove(cs)
                             Exit For
                         End If
                     Next
