@@ -265,12 +265,12 @@ Public Class cProgressBar
     End Sub
 
     ''' <summary>
-    ''' Fill width is the clip width scaled by Value / Maximum, less the 4-pixel margin: clip 204,
+    ''' Fill width is the client width scaled by Value / Maximum, less the 4-pixel margin: width 204,
     ''' Value 50 and Maximum 100 give 98. A Maximum of 0 throws on the Decimal division.
     ''' </summary>
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
         ' Calculate area for drawing the progress.
-        Dim rec As Rectangle = e.ClipRectangle
+        Dim rec As Rectangle = Me.ClientRectangle
         ' The 4 subtracted off the width and height allow for a 2 pixel margin around the progress indicator.
         rec.Width = CInt(CDec(rec.Width) * (CDec(Value) / CDec(Maximum))) - 4
 
@@ -287,9 +287,9 @@ Public Class cProgressBar
         ' The code below is for percentage blocks
         If Me.Style <> ProgressBarStyle.Marquee Then
 
-            ' The gradient spans the whole clip rectangle, so a partial fill shows only its left
+            ' The gradient spans the whole client rectangle, so a partial fill shows only its left
             ' part. At 50% the bar stops short of Color2 at 0.55.
-            Using brush As New Drawing2D.LinearGradientBrush(e.ClipRectangle, Color.Green, Color.Red, 0.0F)
+            Using brush As New Drawing2D.LinearGradientBrush(Me.ClientRectangle, Color.Green, Color.Red, 0.0F)
                 Dim cb As New Drawing2D.ColorBlend()
                 cb.Colors = New Color() {Color1, Color2, Color3}
                 ' GDI+ requires the first position to be 0 and the last to be 1, with one position
@@ -301,7 +301,7 @@ Public Class cProgressBar
             End Using
 
             ' Draw the reflection effect
-            Using brush As Drawing2D.LinearGradientBrush = New Drawing2D.LinearGradientBrush(e.ClipRectangle, Color.FromArgb(147, 255, 255, 255), Color.FromArgb(0, 255, 255, 255), Drawing2D.LinearGradientMode.Vertical)
+            Using brush As Drawing2D.LinearGradientBrush = New Drawing2D.LinearGradientBrush(Me.ClientRectangle, Color.FromArgb(147, 255, 255, 255), Color.FromArgb(0, 255, 255, 255), Drawing2D.LinearGradientMode.Vertical)
                 Dim cb As Drawing2D.ColorBlend = New Drawing2D.ColorBlend()
 
                 ' Semi-transparent white laid over the fill, peaking at alpha 147 near the top,
