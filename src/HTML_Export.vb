@@ -140,13 +140,13 @@ Public Class HTML_Export
                     "{" & vbCrLf &
                     vbTab & "width:" & percent & "%;" & vbCrLf &
                     vbTab & "background-color:" & GetHexColor(ProgressBarColor1) & vbCrLf &
-                    vbTab & "height280px;" & vbCrLf &
+                    vbTab & "height:28px;" & vbCrLf &
                     vbTab & "margin:0;" & vbCrLf &
                     "}" & vbCrLf & vbCrLf &
                     "#progressnum" & vbCrLf &
                     vbTab & "{" & vbCrLf &
                     vbTab & "Text-align: center;" & vbCrLf &
-                    vbTab & "Font - weight: bold;" & vbCrLf &
+                    vbTab & "Font-weight: bold;" & vbCrLf &
                     vbTab & "Font-Size:   18pt;" & vbCrLf &
                     vbTab & "width: 100%;" & vbCrLf &
                     vbTab & "}"
@@ -259,7 +259,7 @@ Public Class HTML_Export
             ' therefore names the round in play while the bar counts one fewer.
             HTMLDoc = HTMLDoc & vbTab & vbTab & "<th id=""Medium"" COLSPAN=1>RND: " & currentRnd & "     (" & Controller.Singleton.Tournament.TourneyCode & ")</th>" & vbCrLf
             HTMLDoc = HTMLDoc & vbTab & vbTab & "<th id=""Medium"" COLSPAN=6>" & Controller.Singleton.Tournament.TourneyTitle & "</th>" & vbCrLf
-            HTMLDoc = HTMLDoc & vbTab & vbTab & "<th id=""Medium"" COLSPAN=4>" & Controller.Singleton.Tournament.JackpotTitle & ": " & Jackpot & "</th>" & vbCrLf
+            HTMLDoc = HTMLDoc & vbTab & vbTab & "<th id=""Medium"" COLSPAN=2>" & Controller.Singleton.Tournament.JackpotTitle & ": " & Jackpot & "</th>" & vbCrLf
             HTMLDoc = HTMLDoc & vbTab & "</tr>" & vbCrLf
             HTMLDoc = HTMLDoc & "</Table>" & vbCrLf
             ' Progress Bar
