@@ -54,7 +54,7 @@ Public Class ListViewComparer
                         Decimal.TryParse(string2, System.Globalization.NumberStyles.Currency, formatProvider, decimal2)
                         result = Decimal.Compare(decimal1, decimal2)
                     ElseIf (IsNumeric(string1) And IsNumeric(string2)) Then
-                        result = Val(string1).CompareTo(Val(string2))
+                        result = CDbl(string1).CompareTo(CDbl(string2))
                     ElseIf (IsDate(string1) And IsDate(string2)) Then
                         result = DateTime.Parse(string1).CompareTo(DateTime.Parse(string2))
                     Else
@@ -67,7 +67,7 @@ Public Class ListViewComparer
                         Decimal.TryParse(string2, System.Globalization.NumberStyles.Currency, formatProvider, decimal2)
                         result = Decimal.Compare(decimal2, decimal1)
                     ElseIf (IsNumeric(string1) And IsNumeric(string2)) Then
-                        result = Val(string2).CompareTo(Val(string1))
+                        result = CDbl(string2).CompareTo(CDbl(string1))
                     ElseIf (IsDate(string1) And IsDate(string2)) Then
                         result = DateTime.Parse(string2).CompareTo(DateTime.Parse(string1))
                     Else
