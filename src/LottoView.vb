@@ -158,6 +158,7 @@ Public Class cLottoView
                 playerID = Controller.SmartFormat(el.Key)
                 '
                 ' now check to see if player id in list
+                PlayerName = ""
                 If Controller.Singleton.PlayerList.ContainsID(playerID) Then
                     PlayerName = Controller.Singleton.getPlayer(playerID)
                 End If
@@ -312,7 +313,9 @@ Public Class cLottoView
             ' code to draw background color if needed
 
             If (_MainFrm.lvLottoView.SelectedIndices.Contains(e.ItemIndex) And _MainFrm.lvLottoView.Focused) Then
-                e.Graphics.FillRectangle(New SolidBrush(Color.FromKnownColor(KnownColor.Highlight)), e.Bounds)
+                Using highlightBrush As New SolidBrush(Color.FromKnownColor(KnownColor.Highlight))
+                    e.Graphics.FillRectangle(highlightBrush, e.Bounds)
+                End Using
                 brush.Color = Color.White
             End If
 
