@@ -110,7 +110,7 @@ Public Module PayoutModule
     Public Function FindDollarCents(value As Decimal) As Decimal
         Dim res As Decimal
         Dim dollars = Math.Truncate(value) * 100
-        res = value - dollars
+        res = value - dollars / 100
         Return res
     End Function
 
