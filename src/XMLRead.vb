@@ -118,7 +118,11 @@ Public Class XMLRead
                 reader = New IO.BinaryReader(fStream)
                 ' The byte length is used as the character count. ReadChars returns fewer
                 ' characters when the decoded text is shorter than that.
-                strData = New String(reader.ReadChars(CInt(numBytes)))
+                Try
+                    strData = New String(reader.ReadChars(CInt(numBytes)))
+                Finally
+                    fStream.Close()
+                End Try
 
                 ' Anything whose first eight characters lack "XML" in any case is treated as
                 ' encoded and passed through Crypt. A file shorter than eight characters makes
@@ -145,6 +149,7 @@ Public Class XMLRead
         Catch ex As Exception
             Dim st As New Diagnostics.StackTrace(True)
             st = New Diagnostics.StackTrace(ex, True)
+            _MainFrm.Cursor = CursorState
             cTopMostMessageBox.Show("Load File", "Error: " & ex.Message & " Line: " & st.GetFrame(0).GetFileLineNumber().ToString, MessageBoxButtons.OK, MessageBoxIcon.Error)
             LoadFile = ""
         End Try
@@ -215,9 +220,9 @@ Public Class XMLRead
                 If FeeElmnt.HasChildNodes Then
                     PayElmnt = CType(FeeElmnt.SelectSingleNode("Payout"), XmlElement)
 
-                    If PayElmnt IsNot Nothing And PayElmnt.HasChildNodes Then
+                    If PayElmnt IsNot Nothing AndAlso PayElmnt.HasChildNodes Then
                         PayoutElmnt = CType(PayElmnt.SelectSingleNode("Payouts"), XmlElement)
-                        If PayoutElmnt IsNot Nothing And PayoutElmnt.HasChildNodes Then
+                        If PayoutElmnt IsNot Nothing AndAlso PayoutElmnt.HasChildNodes Then
                             If CType(PayoutElmnt.SelectSingleNode("Value"), XmlElement) IsNot Nothing Then
                                 'Need to Process Payouts
                                 PayoutElmnt = CType(PayElmnt.SelectSingleNode("Payouts"), XmlElement)
@@ -374,7 +379,7 @@ Public Class XMLRead
                             Round += 1
                             tableNo = 0
                             Tables = CType(RoundElmnt.SelectSingleNode("Tables"), XmlElement)
-                            If Tables IsNot Nothing And Tables.HasChildNodes Then
+                            If Tables IsNot Nothing AndAlso Tables.HasChildNodes Then
                                 For Each Table In Tables.ChildNodes
                                     If Table IsNot Nothing And Table.HasChildNodes Then
                                         tableNo += 1
@@ -386,7 +391,7 @@ Public Class XMLRead
                                         If Singleton.Tournament.isProgressive Then
                                             For Each Team In Table.ChildNodes
                                                 PlayersElmnt = CType(Team.SelectSingleNode("Players"), XmlElement)
-                                                If PlayersElmnt IsNot Nothing And PlayersElmnt.HasChildNodes Then
+                                                If PlayersElmnt IsNot Nothing AndAlso PlayersElmnt.HasChildNodes Then
                                                     For Each Player In PlayersElmnt.ChildNodes
                                                         x += 1
                                                         Players(x) = CInt(Player.InnerText)
@@ -581,7 +586,7 @@ Public Class XMLRead
             If BumpsElmnt IsNot Nothing Then
                 If BumpsElmnt.HasChildNodes Then
                     BumpPlayers = CType(BumpsElmnt.SelectSingleNode("Players"), XmlElement)
-                    If BumpPlayers IsNot Nothing And BumpPlayers.HasChildNodes Then
+                    If BumpPlayers IsNot Nothing AndAlso BumpPlayers.HasChildNodes Then
                         For Each PlayerElmnt In BumpPlayers.ChildNodes
                             ' Reset per entry. A missing PlayerID, Bump, Wood or Paid becomes 0
                             ' rather than carrying over.
@@ -655,7 +660,7 @@ Public Class XMLRead
             If LonesElmnt IsNot Nothing Then
                 If LonesElmnt.HasChildNodes Then
                     PlayersElmnt = CType(LonesElmnt.SelectSingleNode("Players"), XmlElement)
-                    If PlayersElmnt IsNot Nothing And PlayersElmnt.HasChildNodes Then
+                    If PlayersElmnt IsNot Nothing AndAlso PlayersElmnt.HasChildNodes Then
                         For Each PlayerElmnt In PlayersElmnt.ChildNodes
                             ' Reset per entry. A missing PlayerID or Lone becomes 0.
                             plyrID = 0
