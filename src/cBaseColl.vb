@@ -28,7 +28,7 @@ Public Class cBaseColl
     End Sub
     Public Sub Sort()
         'Sort - this selects all the boards by size
-        Dim aList As New Hashtable
+        Dim aList As Hashtable = col
         Dim lvi(2) As String
         Dim dv As DataView
         Dim i As Long
