@@ -387,7 +387,7 @@ exitFunc:
         Dim str As String = Controller.SmartFormat(value)
         Dim i As Integer
         Dim found As Boolean = False
-        For i = 0 To cmbo.Items.Count
+        For i = 0 To cmbo.Items.Count - 1
             If Controller.SmartFormat(cmbo.Items(i)) = str Then
                 cmbo.SelectedIndex = i
                 found = True
@@ -395,7 +395,7 @@ exitFunc:
             End If
         Next
         If Not found Then
-            cmbo.SelectedIndex = i
+            cmbo.SelectedIndex = -1
         End If
     End Sub
 
@@ -1007,6 +1007,7 @@ exitFunc:
             'Delete then Add are used so it works the same as AddOrUpdate in the DataSet object
             If Controller.Singleton.Helper.ExistsPaid(CollKey) Then Controller.Singleton.BumpColl.Remove(CollKey)
             Controller.Singleton.BumpColl.Add(CollKey, CollVal)
+            success = True
         Catch ex As Exception
             Common.ErrorRoutine(System.Reflection.MethodInfo.GetCurrentMethod().Name, ex)
         Finally
@@ -1025,6 +1026,7 @@ exitFunc:
             'Delete then Add are used so it works the same as AddOrUpdate in the DataSet object
             If Controller.Singleton.Helper.ExistsLone(CollKey) Then Controller.Singleton.LoneColl.Remove(CollKey)
             Controller.Singleton.LoneColl.Add(CollKey, CollVal)
+            success = True
         Catch ex As Exception
             Common.ErrorRoutine(System.Reflection.MethodInfo.GetCurrentMethod().Name, ex)
         Finally
