@@ -3,7 +3,7 @@ Public Class cJackpot : Inherits LeaderBoard.cBaseListView
 
 	Private _SortedLones As Dictionary(Of Integer, Integer)
 	''' <summary>
-	''' Holds 43 payout strings, indices 0 to 42, one for each grid row in sorted order.
+	''' Holds payout strings, 43 at first and more when needed, one for each grid row in sorted order.
 	''' </summary>
 	Private _JackpotPayouts(42) As String
 
@@ -18,7 +18,7 @@ Public Class cJackpot : Inherits LeaderBoard.cBaseListView
 
 	Default Public Property JackpotPayouts(ByVal index As Integer) As String
 		Get
-			' Rows past index 42 read as an empty payout rather than failing.
+			' Rows past the end of the array read as an empty payout rather than failing.
 			If index < _JackpotPayouts.Length Then
 				Return _JackpotPayouts(index)
 			Else
@@ -217,8 +217,12 @@ Public Class cJackpot : Inherits LeaderBoard.cBaseListView
 					' the leftover cent is not paid.
 					JackPayout = Math.Truncate(tmpPayout / Convert.ToDecimal(NumPayouts) * 100) / 100
 
+					' The array grows when more players tie than it holds.
+					If NumPayouts > _JackpotPayouts.Length Then
+						ReDim Preserve _JackpotPayouts(NumPayouts - 1)
+					End If
+
 					For i = 0 To NumPayouts - 1
-						' More than 43 tied players exceed the array and end in the Catch.
 						JackpotPayouts(i) = FormatCurrency(JackPayout, 2, TriState.True, TriState.True, TriState.True)
 					Next
 					Exit For
@@ -241,7 +245,7 @@ Public Class cJackpot : Inherits LeaderBoard.cBaseListView
 
 		Dim i As Integer
 
-		For i = 0 To 42
+		For i = 0 To _JackpotPayouts.Length - 1
 			JackpotPayouts(i) = ""
 		Next
 
