@@ -79,7 +79,8 @@ Public Class cLottoList
         If TypeOf (id) Is String Then
             id = CInt(id)
         End If
-        Return HashLottoByID.Item(id)
+        If Not HashLottoByID.ContainsKey(id) Then Return Nothing
+        Return getAllLottoAsStr(id)
     End Function
     Public Function getAllLottoAsStr(id As Object) As String
         Dim ndx As Integer = 1
