@@ -121,6 +121,8 @@ Public Class cLottoPicker
             idx = Controller.SmartFormat(iter.Current.Key)
             If Controller.Singleton.PlayerList.ContainsID(idx) Then
                 player = Controller.Singleton.getPlayer(idx)
+            Else
+                player = ""
             End If
             data = player
             items = iter.Current.Value
