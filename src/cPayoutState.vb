@@ -1212,6 +1212,9 @@ Public Class cPayoutState : Implements IDisposable
     ' IDisposable
     Protected Overridable Sub Dispose(disposing As Boolean)
         If Not Me.disposedValue Then
+            If disposing Then
+                _Tooltip.Dispose()
+            End If
         End If
         Me.disposedValue = True
     End Sub
