@@ -8,6 +8,7 @@ Public Class cPercentState
     Private _MainFrm As frmMain = Nothing
     Private _formLoaded As Boolean = False
     Private exitCode As Boolean = True
+    Private _suspendLimits As Boolean = False
 
     Private _PercentCtrlList01 As New GenCollection(Of NumericUpDown)
     Private _PercentCtrlList02 As New GenCollection(Of NumericUpDown)
@@ -215,6 +216,7 @@ Public Class cPercentState
     Private Sub DefaultSetup()
 
         ' Set All values to their defaults
+        _suspendLimits = True
         UpdateValues(0, 0, My.Settings.dfltpercent0101)
 
         UpdateValues(1, 0, My.Settings.dfltpercent0201)
@@ -258,6 +260,10 @@ Public Class cPercentState
         UpdateValues(7, 5, My.Settings.dfltpercent0806)
         UpdateValues(7, 6, My.Settings.dfltpercent0807)
         UpdateValues(7, 7, My.Settings.dfltpercent0808)
+        _suspendLimits = False
+        For row As Integer = 0 To 7
+            UpdateRow(row)
+        Next
 
     End Sub
 
@@ -466,7 +472,7 @@ Public Class cPercentState
     ''' clamped by the new limits.
     ''' </summary>
     Private Sub UpdateRow(index As Integer)
-        AdjustMaxMin(index)
+        If Not _suspendLimits Then AdjustMaxMin(index)
         AddRow(index)
     End Sub
 
@@ -705,21 +711,28 @@ Public Class cPercentState
         Try
 
 
+            _suspendLimits = True
             For ctrlsNdx As Integer = 0 To 7
                 ctrls = _PercentCtrlLists(ctrlsNdx)
                 For ndx As Integer = 0 To ctrls.Count - 1
                     propName = ctrls(ndx).Name
                     ' The limits are reset before each value is assigned, for the same reason as
-                    ' in UpdateValues. Each assignment raises ValueChanged and re-tightens the
-                    ' row's limits.
+                    ' in UpdateValues. Each assignment raises ValueChanged; the row's limits are
+                    ' re-tightened once every value is loaded.
                     ctrls(ndx).Maximum = 100
                     ctrls(ndx).Minimum = 0
                     ctrls(ndx).Value = CInt(My.Settings(propName))
                 Next
             Next
+            _suspendLimits = False
+            For ctrlsNdx As Integer = 0 To 7
+                UpdateRow(ctrlsNdx)
+            Next
 
         Catch ex As Exception
             Common.ErrorRoutine(Reflection.MethodBase.GetCurrentMethod.Name, ex)
+        Finally
+            _suspendLimits = False
         End Try
     End Sub
 #Region "IDisposable Support"
@@ -727,8 +740,11 @@ Public Class cPercentState
 
     ' IDisposable
     Protected Overridable Sub Dispose(disposing As Boolean)
-        ' No resources are held. This only records that Dispose has been called.
+        ' Releases the owned tooltip and records that Dispose has been called.
         If Not Me.disposedValue Then
+            If disposing Then
+                _Tooltip.Dispose()
+            End If
         End If
         Me.disposedValue = True
     End Sub
