@@ -327,7 +327,7 @@ Public Class cPlayerAlias : Inherits cBaseListView
         Try
             Dim playerId As String = getPlayerId()
             If Not (playerId = "00") Then
-                Singleton.PlayerList.setAlias(playerId, _MainFrm.txtAliasCtrl.Text)
+                Singleton.PlayerList.setAlias(playerId, Trim(_MainFrm.txtAliasCtrl.Text))
             End If
             Singleton.LeaderviewRefresh = True
         Catch ex As Exception
