@@ -82,7 +82,7 @@ Public Class cPlayerList
 
     Public Function getID(name As String) As Integer
         ' A name that is not found gives Nothing, which CInt turns into 0.
-        Return CInt(HashByName(name))
+        Return CInt(HashByName(Trim(name)))
     End Function
 
     Public Function getAlias(id As Object) As String
