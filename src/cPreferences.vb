@@ -171,10 +171,14 @@ Public Class cPreferences
                     Then
                     ' White text keeps the selected item readable on the highlight background
                     ' drawn by DrawBackground.
-                    e.Graphics.DrawString(CurrentItem.Text, e.Font, New SolidBrush(White), e.Bounds)
+                    Using textBrush As New SolidBrush(White)
+                        e.Graphics.DrawString(CurrentItem.Text, e.Font, textBrush, e.Bounds)
+                    End Using
 
                 Else
-                    e.Graphics.DrawString(CurrentItem.Text, e.Font, New SolidBrush(CurrentItem.Color), e.Bounds)
+                    Using textBrush As New SolidBrush(CurrentItem.Color)
+                        e.Graphics.DrawString(CurrentItem.Text, e.Font, textBrush, e.Bounds)
+                    End Using
                 End If
             End If
 
@@ -504,16 +508,17 @@ Public Class cPreferences
             ' selections override the two preview boxes.
             UpdatePrefImages()
 
-            ' Only comboColor1 is tested, so comboColor2 must also have a selection whenever
-            ' comboColor1 does.
+            ' comboColor2 is read only when it also has a selection.
             If _MainFrm.comboColor1.SelectedItem IsNot Nothing Then
                 Dim selectedItem1 As New ColoredComboboxItem
                 selectedItem1 = CType(_MainFrm.comboColor1.SelectedItem, ColoredComboboxItem)
                 _MainFrm.PictureBox1.BackColor = selectedItem1.Color
 
-                Dim selectedItem2 As New ColoredComboboxItem
-                selectedItem2 = CType(_MainFrm.comboColor2.SelectedItem, ColoredComboboxItem)
-                _MainFrm.PictureBox2.BackColor = selectedItem2.Color
+                If _MainFrm.comboColor2.SelectedItem IsNot Nothing Then
+                    Dim selectedItem2 As New ColoredComboboxItem
+                    selectedItem2 = CType(_MainFrm.comboColor2.SelectedItem, ColoredComboboxItem)
+                    _MainFrm.PictureBox2.BackColor = selectedItem2.Color
+                End If
             End If
         Catch ex As Exception
             ErrorRoutine(Reflection.MethodBase.GetCurrentMethod.Name, ex)
@@ -619,9 +624,9 @@ Public Class cPreferences
             ' The extension key is written first. If the command key write then fails, .EPC points
             ' to a ProgID with no open command. Any refused registry write ends in ErrorRoutine.
             My.Computer.Registry.ClassesRoot.CreateSubKey(".EPC").SetValue("", "EuchrePad", Microsoft.Win32.RegistryValueKind.String)
-            ' The command becomes the executable path, a space, "%l" in quotes, and a trailing
-            ' space.
-            My.Computer.Registry.ClassesRoot.CreateSubKey("EuchrePad\shell\open\command").SetValue("", Application.ExecutablePath & " " & Chr(34) & "%l" & Chr(34) & " ", Microsoft.Win32.RegistryValueKind.String)
+            ' The command becomes the executable path in quotes, a space, "%l" in quotes, and a
+            ' trailing space.
+            My.Computer.Registry.ClassesRoot.CreateSubKey("EuchrePad\shell\open\command").SetValue("", Chr(34) & Application.ExecutablePath & Chr(34) & " " & Chr(34) & "%l" & Chr(34) & " ", Microsoft.Win32.RegistryValueKind.String)
 
         Catch ex As Exception
             ErrorRoutine(Reflection.MethodBase.GetCurrentMethod.Name, ex)
