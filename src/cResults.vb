@@ -192,9 +192,10 @@ exitsub:
                 If Len(InfoPlayerPayout) = 0 Then InfoPlayerPayout = " "
                 ' Rank only advances when the score changes. Scores 200, 200, 180 give ranks 1, 1,
                 ' 2.
-                If PrevScore <> kv.Value Then PrevSortedCount += 1
+                If InfoPlayer = 0 OrElse PrevScore <> kv.Value Then PrevSortedCount += 1
                 PrevScore = kv.Value
                 InfoPlayerID = Controller.SmartFormat(kv.Key)
+                InfoPlayerAlpha = ""
                 If Controller.Singleton.PlayerList.ContainsID(InfoPlayerID) Then
                     InfoPlayerAlpha = Controller.Singleton.getPlayer(InfoPlayerID)
                 End If
@@ -214,7 +215,7 @@ exitsub:
                 CellText(5) = InfoPlayerLoneNum
 
                 addToWinnerGrid(CellText)
-                InfoTotalPayout = InfoTotalPayout + InfoPlayerPayout
+                If Len(Trim(InfoPlayerPayout)) > 0 Then InfoTotalPayout = InfoTotalPayout + InfoPlayerPayout
             Next
 
             _MainFrm.lbltwTotalPayout.Text = CurrencyFormat(InfoTotalPayout)
