@@ -219,10 +219,10 @@ Public Class cRounder
         Dim NonRounded As Decimal = 0
         Try
             ClearPayout()
-            ' With no scores the payouts stay empty and Roundup is skipped, so RoundupList keeps
-            ' its earlier contents.
+            Clear()
+            ' With no scores the payouts and RoundupList stay empty and Roundup is skipped.
             If ScoreObj.ScoreCount = 0 Then Exit Sub
-            While counter <= Payouts
+            While counter < Payouts
                 If score < ScoreObj.ScoreCount Then
                     scoreCount = ScoreObj(score).Count           ' Get count for score
                     If scoreCount = 1 Then               ' No Ties
