@@ -18,7 +18,7 @@ Public Class cTopMostMessageBox
         r = SystemInformation.VirtualScreen
         ' 1x1 pixels, because the host must be shown to take focus yet should not be seen.
         f.Size = New Size(1, 1)
-        f.Location = New Point(r.Bottom + 10, r.Right + 10)
+        f.Location = New Point(r.Right + 10, r.Bottom + 10)
         f.Show()            'Need to show so we can focus on it, then bring to front.
         f.Focus()           'form needs to have focus
         f.BringToFront()    'bring form to front because we are working with a TopMost message box
