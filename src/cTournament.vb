@@ -208,7 +208,7 @@ Public Class cTournament
         End Set
     End Property
 
-    Public ReadOnly Property TourneyTypeLabel As ETourneyTypeID
+    Public ReadOnly Property TourneyTypeLabel As String
         Get
             Return (IIf(TourneyType = ETourneyType.TYPE_PROGRESSIVE, eProgressive, eTeam))
         End Get
