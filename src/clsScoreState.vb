@@ -181,9 +181,13 @@ Public Class cScoreState
         Catch ex As Exception
             ErrorRoutine(Reflection.MethodBase.GetCurrentMethod.Name, ex)
         Finally
-            ' Set in Finally, so formatting runs even when the lookup fails. The flags ask for a
+            ' Set in Finally; a failed lookup returns an empty string unformatted. The flags ask for a
             ' leading digit, parentheses for negatives and digit grouping.
-            GetPayout = FormatCurrency(retVal, 2, TriState.True, TriState.True, TriState.True)
+            If retVal <> "" Then
+                GetPayout = FormatCurrency(retVal, 2, TriState.True, TriState.True, TriState.True)
+            Else
+                GetPayout = retVal
+            End If
         End Try
     End Function
     Private Sub UpdateListView()
