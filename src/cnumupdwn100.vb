@@ -82,7 +82,7 @@ Public Class cnumupdwn100
                     valnr = 0
                 End If
                 valn = CDec(valnt + CDec(valnr) / 100)
-                skipmsg = True
+                skipmsg = (valn <> mNumUpDwn.Value)
                 mNumUpDwn.Value = valn
             Else
                 If valnr <> 0 Then
@@ -93,7 +93,7 @@ Public Class cnumupdwn100
 
                 End If
                 valn = CDec(valnt + CDec(valnr) / 100)
-                skipmsg = True
+                skipmsg = (valn <> mNumUpDwn.Value)
                 mNumUpDwn.Value = valn
 
             End If
