@@ -87,6 +87,9 @@ Public Class cnumupdwn50
                     valnr = 50
                 ElseIf valnr < 75 Then
                     valnr = 75
+                Else
+                    valnt += 1
+                    valnr = 0
                 End If
                 valn = CDec(valnt + CDec(valnr / 100))
                 skipmsg = True
