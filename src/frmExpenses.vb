@@ -192,8 +192,8 @@ Public Class frmExpenses
         Dim txt = CType(txtCtrl, TextBox)
 
 
-        ' An empty box becomes "0" so it formats as $0.00 instead of failing the conversion.
-        If txt.Text.Length = 0 Then
+        ' An empty or non-numeric box becomes "0" so it formats as $0.00 instead of failing the conversion.
+        If txt.Text.Length = 0 OrElse Not IsNumeric(txt.Text) Then
             txt.Text = "0"
         End If
         txt.Text = FormatCurrency(txt.Text, 2)
