@@ -431,13 +431,14 @@ Partial Public Class frmMain
     Private Sub cmdPause_Click(sender As Object, e As EventArgs) Handles cmdPause.Click
     End Sub
     Private Sub lvGameDetail_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles lvGameDetail.MouseDoubleClick
-        Dim frm As New frmPlayerGame
-        ' The player ID is read from the Tag of the focused row, so every row in lvGameDetail must
-        ' carry its player ID in Tag. It is set before ShowDialog so the dialog has it when it
-        ' loads.
-        frm.PlayerID = CStr(CType(sender, ListView).FocusedItem.Tag())
-        ' ShowDialog is modal and blocks this handler until the player dialog closes.
-        frm.ShowDialog()
+        Using frm As New frmPlayerGame
+            ' The player ID is read from the Tag of the focused row, so every row in lvGameDetail
+            ' must carry its player ID in Tag. It is set before ShowDialog so the dialog has it
+            ' when it loads.
+            frm.PlayerID = CStr(CType(sender, ListView).FocusedItem.Tag())
+            ' ShowDialog is modal and blocks this handler until the player dialog closes.
+            frm.ShowDialog()
+        End Using
     End Sub
     Private Sub btnDataLocation_Click(sender As Object, e As EventArgs) Handles btnDataLocation.Click
         Controller.Preferences.btnDataLocation_Click(sender, e)
