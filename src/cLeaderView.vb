@@ -425,7 +425,7 @@ Public Class cLeaderView
 
             Dim intScore As Integer = Score
 
-            If previousScore <> Score Then
+            If player = 0 OrElse previousScore <> Score Then
                 Place += 1
                 Place += tieCnt
                 tieCnt = 0
@@ -553,7 +553,7 @@ Public Class cLeaderView
             scoreVal = (Score)
             ' Place advances by one plus the ties just passed. Scores 50, 50, 40 get places 1, 1,
             ' 3: the second 50 only bumps tiecnt, and the 40 adds 1 + 1.
-            If previousScore <> Score Then
+            If player = 0 OrElse previousScore <> Score Then
                 Place += 1
                 Place += tiecnt
                 tiecnt = 0
