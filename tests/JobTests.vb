@@ -32,6 +32,9 @@ Public Class JobTests
                    ' A click sets the state; under Mono only that raises CheckStateChanged.
                    main.chkPaidAlias.CheckState = CheckState.Checked
                    Assert.Equal(1, CInt(Controller.Singleton.PlayerList.getPaid(CInt(second.ID))))
+                   ' Spaces around an alias are not kept, so the duplicate check still finds it.
+                   save(" Deuce ")
+                   Assert.Equal("Deuce", Controller.Singleton.PlayerAlias.GetAlias(second.ID))
                End Sub)
     End Sub
 

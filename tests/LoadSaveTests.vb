@@ -71,13 +71,22 @@ Public Class LoadSaveTests
                    Controller.Singleton.Tournament.Expense(2) = 5
                    Controller.Singleton.Tournament.Expense(3) = 7
                    Dim shownPrize As String = Nothing
+                   Dim leftOther As String = Nothing
                    Ui.OnDialog = Sub(f)
                                      Dim sheet = CType(f, frmExpenses)
                                      shownPrize = sheet.txtPrize.Text
                                      sheet.txtSnack.Text = "9"
+                                     ' A lone decimal point, left by moving on, reads as nothing spent.
+                                     sheet.txtOther.Text = "."
+                                     Try
+                                         GetType(frmExpenses).GetMethod("txtOther_LostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(sheet, {sheet.txtOther, EventArgs.Empty})
+                                     Catch ex As Exception
+                                     End Try
+                                     leftOther = sheet.txtOther.Text
                                  End Sub
                    Controller.Singleton.EntryFee.btnExpenses_Click(main.btnExpenses, EventArgs.Empty)
                    Assert.Equal("$5.00", shownPrize)
+                   Assert.Equal("$0.00", leftOther)
                    Assert.Equal(5, CInt(Controller.Singleton.Tournament.Expense(2)))
                    Assert.Equal(9, CInt(Controller.Singleton.Tournament.Expense(3)))
                End Sub)

@@ -22,6 +22,35 @@ Public Class MoneyTests
     End Sub
 
     <Fact>
+    Public Sub DefaultAndCancelGiveTheWholePercentRowBack()
+        Ui.Run(Sub()
+                   Dim main = Ui.LoadSample()
+                   Dim row = Function() {main.percent0301.Value, main.percent0302.Value, main.percent0303.Value}
+                   main.percent0301.Value = 80
+                   main.percent0302.Value = 60
+                   Ui.Raise(main, "btnDefault_Click", main.btnDefault)
+                   Assert.Equal({50D, 30D, 20D}, row())
+                   Dim settings = Global.LeaderBoard.My.MySettings.Default
+                   main.percent0301.Value = 80
+                   main.percent0302.Value = 60
+                   Ui.Raise(main, "ButtonCancel_Click", main.ButtonCancel)
+                   Assert.Equal({CDec(settings.percent0301), CDec(settings.percent0302), CDec(settings.percent0303)}, row())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BeforeAnyScoreEveryoneStandsFirst()
+        Ui.Run(Sub()
+                   Dim main = Ui.LoadSample()
+                   Ui.EnterTab(main, main.tbResults)
+                   Assert.NotEmpty(main.lvWinnerView.Items)
+                   Assert.All(main.lvWinnerView.Items.Cast(Of ListViewItem)(), Sub(i) Assert.Equal("01", i.SubItems(3).Text))
+                   Ui.EnterTab(main, main.tbLeaders)
+                   Assert.All(main.lvLeaderView.Items.Cast(Of ListViewItem)(), Sub(i) Assert.Equal("1", i.SubItems(1).Text))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub LeadersRankWithPayoutsAndSplitTies()
         Ui.Run(Sub()
                    Dim main = ScoreTests.OpenScores()
