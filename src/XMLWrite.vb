@@ -412,7 +412,6 @@ Err_Handler:
         Dim xmlContent As XmlElement
         Dim lastRound As Integer
         Dim index As String
-        Dim plort As Integer
         Dim rounds As String
         Dim plorts As String
         Dim theScore As String
@@ -490,7 +489,6 @@ Err_Handler:
         Dim xmlContent As XmlElement
         Dim fnd As Boolean
         Dim index As String
-        Dim plort As Integer
         Dim plorts As String
         Dim theBump As String
         Dim theWood As String
@@ -595,7 +593,6 @@ Err_Handler:
         Dim xmlContent As XmlElement
         Dim fnd As Boolean
         Dim index As String
-        Dim plort As Integer
         Dim plorts As String
         Dim theLone As String
 

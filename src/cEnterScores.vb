@@ -1316,7 +1316,6 @@ Public Class cEnterScores
     ''' the selected player and refreshes the needed-score count.
     ''' </summary>
     Private Sub LoadControls()
-        Dim boShowAllControls As Boolean
 
         Try
             logMsg("cEnterScores: " & Reflection.MethodBase.GetCurrentMethod().Name)
@@ -1648,7 +1647,6 @@ Public Class cEnterScores
     End Sub
 
     Private Sub LoadPaidControls()
-        Dim fullkey As String
 
         Try
             logMsg("cEnterScores: ---------------" & Reflection.MethodBase.GetCurrentMethod().Name & "---------------")
@@ -2606,17 +2604,13 @@ Public Class cEnterScores
     ''' </summary>
     Private Function GetNextTable(ByRef nextTable As Integer) As Boolean
         Dim key As String
-        Dim collationKey As String
         Dim targetKey As Integer
         Dim iTarget As String
         Dim jTarget As String
         Dim targetIndex As Integer
         Dim fullkey As String
-        Dim targetFullKey As String
-        Dim Table As Integer
         Dim iTable As Integer
         Dim cntLoop As Integer
-        Dim cntEmpty As Integer
         Dim gotNext As Boolean = False
 
         Try
@@ -2681,18 +2675,13 @@ Public Class cEnterScores
         Dim BaseName As String
         Dim nBaseIndex As Integer
         Dim fullkey As String
-        Dim iAlias As String
-        Dim lookupkey As Integer
 
         Dim iTable As Integer
         Dim iTarget As Integer
-        Dim jTarget As Integer
-        Dim cntLoop As Integer
         Dim cntEmpty As Integer
         Dim Table As Integer
         Dim baseKey As String
         Dim targetKey As String
-        Dim targetCollationKey As String
         Dim targetIndex As String
         Dim targetFullKey As String
 
@@ -2750,16 +2739,12 @@ Public Class cEnterScores
         Dim BaseName As String
         Dim nBaseIndex As Integer
         Dim fullkey As String
-        Dim iAlias As String
-        Dim lookupkey As Integer
 
-        Dim iTable As Integer
         Dim iTarget As Integer
         Dim cntEmpty As Integer
         Dim Table As Integer
         Dim baseKey As String
         Dim targetKey As String
-        Dim targetCollationKey As String
         Dim targetIndex As String
         Dim targetFullKey As String
 
@@ -2816,7 +2801,6 @@ Public Class cEnterScores
     ''' </summary>
     Private Sub UpdateTableNumbers()
         Dim iCurrent As Integer
-        Dim nNewIndex As Integer
         Dim nextTable As String = "01"
         Dim scoreFound As Boolean = False
         Dim targetKey As String

@@ -546,8 +546,6 @@ exitFunc:
     ''' later.
     ''' </summary>
     Public Function CalcEstFinish() As String
-        Dim currRound As Integer = Controller.Singleton.Tournament.CurrentRound
-        Dim finsih As String = ""
         Dim estFinishDate As Date
         If Controller.Singleton.TournamentStarted Then
             Controller.Singleton.Timer.SetAverageRoundTime(CalcAvgTime())
@@ -743,7 +741,7 @@ exitFunc:
     ''' calling Crypt on its output gives back the input.
     ''' </summary>
     Public Function Crypt(ByVal data As String) As String
-        Dim cnt As Long, i As Long
+        Dim cnt As Long
         Dim sb As New StringBuilder
 
         cnt = Len(data)
@@ -823,7 +821,6 @@ exitFunc:
 
         Dim nbr As Integer
         Dim row As Integer
-        Dim idx As Integer
         Dim extra As Integer
         Try
             nbr = 0

@@ -28,7 +28,6 @@ Public Class cResults
     Public Sub UpdateBumpGrid()
         Dim A As String
         Dim InfoPlayerID As String
-        Dim InfoPlayerAlpha As String
         Dim InfoPlayerMoney As String
         Dim InfoPlayerBumpCount As String
         Dim InfoPlayerWoodCount As String
@@ -163,15 +162,11 @@ exitsub:
     Public Sub UpdateWinnerGrid()
         Dim InfoPlayer As Integer
         Dim InfoPlayerID As String
-        Dim InfoPlayerScore As Integer
         Dim InfoPlayerLone As String
         Dim InfoPlayerLoneNum As Integer
         Dim InfoTotalPayout As Decimal
-        Dim Tmp_Total_Payout As Decimal
-        Dim RowCount As Integer
         Dim PrevScore As Integer
         Dim PrevSortedCount As Integer
-        Dim InfoSortedCount As Integer
         Dim InfoPlayerAlpha As String = ""
         Dim InfoPlayerPayout As String
         Dim CellText(5) As String

@@ -434,7 +434,6 @@ Public Class cRounder
     ''' each player the same rounded share.
     ''' </summary>
     Private Sub MethodThree(ByVal tiecount As Integer, ByVal curIndex As Integer, ByVal payoutList As List(Of Decimal))
-        Dim addvalue As Decimal
         Dim loosechangecount As Decimal
         Try
             If HasCents(RndPayout(curIndex)) Then
