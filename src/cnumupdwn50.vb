@@ -30,7 +30,7 @@ Public Class cnumupdwn50
     Private Sub mNumUpDwn_ValueChanged(sender As Object, e As EventArgs) Handles mNumUpDwn.ValueChanged
         Dim valn As Decimal = mNumUpDwn.Value
         Dim valo As Decimal
-        Dim FleaCar As Boolean
+        Dim IsTrunc As Boolean
         Dim valnt As Integer = 0
         Dim valot As Integer = 0
         Dim valnr As Integer = 0
@@ -49,14 +49,14 @@ Public Class cnumupdwn50
 
         valnt = Convert.ToInt32(Math.Truncate(valn))
         valot = Convert.ToInt32(Math.Truncate(valo))
-        FleaCar = CBool(IIf(valnt <> valot, True, False))
+        IsTrunc = CBool(IIf(valnt <> valot, True, False))
         valnr = Convert.ToInt32((valn - valnt) * 100)
         If valo = valn Then
             Exit Sub
         ElseIf valo < valn Then
             If valnr Mod 25 <> 0 Then
                 ' If the whole number moved, the fraction is cleared rather than snapped.
-                If FleaCar = True Then
+                If IsTrunc = True Then
                     valnr = 0
                 Else
                     ' Rising within one unit: 7.05 and 7.45 give 7.25, 7.70 gives 7.50, 7.90 gives
