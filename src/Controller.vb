@@ -552,8 +552,8 @@ Module Controller
         ' Only user-scoped settings are shown in the grid; application-scoped ones are read-only
         ' at run time.
         Dim usa As UserScopedSettingAttribute = New UserScopedSettingAttribute
-        Dim attrCollar As AttributeCollection = New AttributeCollection(usa)
-        _MainFrm.PropertyGrid.BrowsableAttributes = attrCollar
+        Dim attrCollection As AttributeCollection = New AttributeCollection(usa)
+        _MainFrm.PropertyGrid.BrowsableAttributes = attrCollection
     End Sub
 
     ''' <summary>

@@ -214,7 +214,7 @@ Public Class cRounder
         Dim score = 0
         Dim scoreCount As Integer
         Dim curScore As Decimal = 0
-        Dim tieayout As Decimal
+        Dim tiePayout As Decimal
         Dim counttotal As Integer = 0
         Dim NonRounded As Decimal = 0
         Try
@@ -237,12 +237,12 @@ Public Class cRounder
                             curScore += DisbursementObj(j)            ' current position.
                         Next
                         ' E.g. a three-way tie over places worth 300, 200 and 100 gives 200 each.
-                        tieayout = Roundit(curScore / scoreCount)     ' Split evenly and round
+                        tiePayout = Roundit(curScore / scoreCount)     ' Split evenly and round
                         ' Every tied player gets an entry, so PayoutList can hold more entries
                         ' than Payouts.
                         For j As Integer = counter To counttotal
-                            AddPayout(tieayout)                       ' put scores into execution
-                            NonRounded += tieayout
+                            AddPayout(tiePayout)                       ' put scores into execution
+                            NonRounded += tiePayout
                         Next
                     End If
                 End If
