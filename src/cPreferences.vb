@@ -611,8 +611,7 @@ Public Class cPreferences
 
     Public Sub txtSettingByePoints_Validated(sender As Object, e As EventArgs)
 
-        ' There is no Try block here, so text that CInt cannot convert raises out of the handler.
-        ' By then the setting has already been written.
+        ' SmartFormat turns text that is not a number into "00", so such text gives 0 bye points.
         My.Settings.Item("ByePoints") = Controller.SmartFormat(_MainFrm.txtSettingByePoints.Text)
         Controller.Singleton.Tournament.ByePoints = CInt(Controller.SmartFormat(_MainFrm.txtSettingByePoints.Text))
     End Sub
