@@ -136,7 +136,6 @@ Public Class XMLRead
                 pos = strData.IndexOf("<")
                 ' The browser gets the same decoded, trimmed text that is returned to the parser.
                 _MainFrm.xmlBrowser.DocumentText = strData.Substring(CInt(pos))
-                fStream.Close()
                 LoadFile = strData.Substring(CInt(pos))
 
                 _MainFrm.Cursor = CursorState
