@@ -185,8 +185,8 @@ exitsub:
                 InfoPlayer += 1
                 InfoPlayerPayout = Controller.Singleton.ScoreState.GetPayout(InfoPlayer)
                 If Len(InfoPlayerPayout) = 0 Then InfoPlayerPayout = " "
-                ' Rank only advances when the score changes. Scores 200, 200, 180 give ranks 1, 1,
-                ' 2.
+                ' The first row is rank 1; rank then advances only when the score changes. Scores
+                ' 200, 200, 180 give ranks 1, 1, 2.
                 If InfoPlayer = 0 OrElse PrevScore <> kv.Value Then PrevSortedCount += 1
                 PrevScore = kv.Value
                 InfoPlayerID = Controller.SmartFormat(kv.Key)
