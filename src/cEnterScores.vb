@@ -2810,9 +2810,8 @@ Public Class cEnterScores
         Dim fullkey As String
         Dim targetFullKey As String
         Dim baseKey As String
-        ' Ten slots, 0 to 9. This method handles at most ten tables, since a higher index throws
-        ' into the catch.
-        Dim arNumbers(9) As String
+        ' One slot per table, sized once the tournament is read below.
+        Dim arNumbers() As String
         Dim iNumbers As Integer = 0
         ' The list is rebuilt by the program, so the table box's SelectedIndexChanged must not
         ' take it for the user's choice and rebuild it again.
@@ -2822,6 +2821,7 @@ Public Class cEnterScores
 
         Try
             HasFocusCtrl = Nothing
+            ReDim arNumbers(Controller.Singleton.Tournament.TotalTables - 1)
             For iCurrent = 1 To Controller.Singleton.Tournament.TotalTables
                 scoreFound = False
 

@@ -121,6 +121,29 @@ Public Class TableEntryTests
     End Sub
 
     <Fact>
+    Public Sub EveryTableOfTwelveIsListed()
+        Ui.Run(Sub()
+                   Dim main = ScoreTests.OpenScores()
+                   ' The sample's heading with 48 players seated at 12 tables for one round.
+                   Dim sample = File.ReadAllText(Ui.SamplePath())
+                   Dim keys = String.Concat(Enumerable.Range(1, 48).Select(Function(i) String.Format("<PlayerKey><PlayerName>Player {0}</PlayerName><PlayerID>{0}</PlayerID></PlayerKey>", i)))
+                   Dim tables = String.Concat(Enumerable.Range(0, 12).Select(Function(t) String.Format("<Table><Team><Players><Player>{0}</Player><Player>{1}</Player></Players></Team><Team><Players><Player>{2}</Player><Player>{3}</Player></Players></Team></Table>", 4 * t + 1, 4 * t + 2, 4 * t + 3, 4 * t + 4)))
+                   Dim target = Path.Combine(Ui.NewFolder(), "Big.EPC")
+                   File.WriteAllText(target, sample.Substring(0, sample.IndexOf("<PlayerKeys>")).Replace(">8<", ">48<").Replace("<TotalRounds>3", "<TotalRounds>1") & "<PlayerKeys>" & keys & "</PlayerKeys><RosterRounds><Round><Tables>" & tables & "</Tables></Round></RosterRounds></Tournament>")
+                   Controller.DataFileLoaded = False
+                   Assert.True(main.LoadAndRestore(target))
+                   Ui.EnterTab(main, main.tbScore)
+                   main.TableEntryModeToolStripMenuItem.PerformClick()
+                   Try
+                       Assert.Equal(12, main.comboTableNumber.Items.Count)
+                       Assert.DoesNotContain(Ui.Shown, Function(t) t.StartsWith("Error"))
+                   Finally
+                       main.NameEntryModeToolStripMenuItem.PerformClick()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub PickingATableShowsItsPlayersAndSavesTheirScore()
         Ui.Run(Sub()
                    Dim main = ScoreTests.OpenScores()
