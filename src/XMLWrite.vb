@@ -39,7 +39,7 @@ Public Class XMLWrite
         Dim xmlDoc As New XmlDocument
         ' Set only after the document exists. Any error while building a section jumps to
         ' Err_Handler, shows the message and returns False. Errors while writing the file are
-        ' handled inside SaveFile, so those still return True.
+        ' shown inside SaveFile and also return False.
         On Error GoTo Err_Handler
         Dim xmlDoc_Node As XmlNode
         Dim xmlDeclaration As XmlDeclaration
@@ -105,7 +105,7 @@ Public Class XMLWrite
 
         ' The file is written only after every section has been built, so a build error never
         ' touches the existing file.
-        SaveFile(xmlDoc, bkFile)
+        If Not SaveFile(xmlDoc, bkFile) Then Exit Function
         xmlDoc = Nothing
         CreateSaveDoc = True
         ' With showMsg False a successful save is silent; errors are still shown.
@@ -131,28 +131,29 @@ Err_Handler:
 
     ''' <summary>
     ''' Encrypts the document text with Helper.Crypt and writes it to bkFile, replacing any existing
-    ''' file.
+    ''' file. Returns True once the file is in place.
     ''' </summary>
-    Private Sub SaveFile(ByVal xmlDoc As XmlDocument, bkFile As String)
+    Private Function SaveFile(ByVal xmlDoc As XmlDocument, bkFile As String) As Boolean
         Dim objFileStream As FileStream
         Dim enc_Byte_Content As String
         Dim objBinaryWriter As BinaryWriter
 
         Try
-            ' The old file is removed before the content is encrypted and written, so a failure
-            ' after this point leaves no file at bkFile. Such failures are shown here and never
-            ' reach the caller.
-            DeleteFile(bkFile)
+            ' The content is written beside bkFile first and replaces the old file only once it is
+            ' complete, so a failure leaves the old file at bkFile. Such failures are shown here.
             Dim content As String = Common.AsString(xmlDoc)
             enc_Byte_Content = controller.Singleton.Helper.Crypt(content)
 
-            objFileStream = New FileStream(bkFile, FileMode.Create)
+            objFileStream = New FileStream(bkFile & ".tmp", FileMode.Create)
             objBinaryWriter = New BinaryWriter(objFileStream)
             ' Written as characters with no length prefix, the form LoadFile reads back; a prefix
             ' could decode to "<" and be taken for the start of the XML.
             objBinaryWriter.Write(enc_Byte_Content.ToCharArray())
             objBinaryWriter.Close()
             objFileStream = Nothing
+            DeleteFile(bkFile)
+            File.Move(bkFile & ".tmp", bkFile)
+            SaveFile = True
         Catch ex As Exception
             cTopMostMessageBox.Show("Save File",
                                     "The following error occurred: " & vbCrLf &
@@ -160,13 +161,13 @@ Err_Handler:
                                     MessageBoxButtons.OK,
                                     MessageBoxIcon.Error)
         End Try
-    End Sub
+    End Function
 
     Private Sub DeleteFile(ByVal filename As String)
         Dim fi As New IO.FileInfo(filename)
 
-        ' Any error from the delete is ignored. FileMode.Create below overwrites a file that was
-        ' left in place.
+        ' Any error from the delete is ignored. A file left in place makes the move in SaveFile
+        ' fail, which SaveFile shows.
         On Error Resume Next
         fi.Delete()
     End Sub

@@ -30,6 +30,8 @@ Public Class LoadSaveTests
                        .Tournament.TourneyTitle &= New String("x"c, 15900 - CInt(New FileInfo(file).Length))
                        .xWrite.CreateSaveDoc(file, False)
                        Assert.InRange(New FileInfo(file).Length, 15872, 15999)
+                       ' A file that cannot be written is reported, so no caller takes it for saved.
+                       Assert.False(.xWrite.CreateSaveDoc(Path.Combine(Ui.NewFolder(), "missing", "Saved.EPC"), False))
 
                        Controller.DataFileLoaded = False
                        Assert.True(main.LoadAndRestore(file))
