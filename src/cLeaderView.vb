@@ -179,6 +179,7 @@ Public Class cLeaderView
             Singleton.RefreshMonitor()
 
         Catch ex As Exception
+            _updatingFile = False
             Common.ErrorRoutine(System.Reflection.MethodBase.GetCurrentMethod.Name, ex)
         End Try
 
@@ -516,7 +517,7 @@ Public Class cLeaderView
             fields(4) = SmartFormat(intlonecnt)
             fields(5) = SmartFormat(CInt(bumpCnt_str))
             fields(6) = SmartFormat(CInt(wood_str))
-            If CDec(payOut) > 0 Then
+            If IsNumeric(payOut) AndAlso CDec(payOut) > 0 Then
                 fields(7) = payOut
                 fields(8) = "Y"
             Else
@@ -609,7 +610,7 @@ Public Class cLeaderView
             fields(5) = SmartFormat(intlonecnt)
 
             ' With PayoutCnt 0 every player counts as a winner, whatever the payout text.
-            If Singleton.PayoutCnt = 0 Or CDec(payOut) > 0 Then
+            If Singleton.PayoutCnt = 0 OrElse (IsNumeric(payOut) AndAlso CDec(payOut) > 0) Then
                 fields(2) = payOut
                 fields(6) = "Y"
                 payoutPay = True
