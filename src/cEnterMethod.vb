@@ -49,21 +49,21 @@ Public Class cEnterMethod : Inherits cLeaderBase : Implements IDisposable
 
         Select Case index
             Case eEnterMethod.em_TableMethod
-                TableContolState = prevControlState
-                Controller.Singleton.EnterScores.ScoreState = NameContolState
-                ' The current checkAll state is saved and the other saved one applied, so each
-                ' field holds the setting of the mode not on screen.
-                SaveTableCheckAllSetting = _MainFrm.checkAll.CheckState
-                _MainFrm.checkAll.CheckState = SaveNamesCheckAllSetting
+                NameContolState = prevControlState
+                Controller.Singleton.EnterScores.ScoreState = TableContolState
+                ' The checkAll state of the mode being left is saved under that mode and the new
+                ' mode's saved one applied.
+                SaveNamesCheckAllSetting = _MainFrm.checkAll.CheckState
+                _MainFrm.checkAll.CheckState = SaveTableCheckAllSetting
 
                 ' Ends the name combo at the table combo's right edge. With name Left 10, table
                 ' Left 200 and Width 50, and score Left 260, the width is 240.
                 frmMain.comboPlayerName.Width = _MainFrm.comboScorePlayer.Left - _MainFrm.comboPlayerName.Left - (_MainFrm.comboScorePlayer.Left - (_MainFrm.comboTableNumber.Left + _MainFrm.comboTableNumber.Width))
             Case eEnterMethod.em_NameMethod
-                NameContolState = prevControlState
-                Controller.Singleton.EnterScores.ScoreState = TableContolState
-                SaveNamesCheckAllSetting = _MainFrm.checkAll.CheckState
-                _MainFrm.checkAll.CheckState = SaveTableCheckAllSetting
+                TableContolState = prevControlState
+                Controller.Singleton.EnterScores.ScoreState = NameContolState
+                SaveTableCheckAllSetting = _MainFrm.checkAll.CheckState
+                _MainFrm.checkAll.CheckState = SaveNamesCheckAllSetting
 
                 ' Leaves the same gap before the table combo as after it. With the same numbers
                 ' the width is 180, ending 10 short of 200.
